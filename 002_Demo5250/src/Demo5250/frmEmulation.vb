@@ -1,0 +1,441 @@
+Option Strict Off
+Option Explicit On 
+Namespace Demo5250
+Friend Class frmEmulation
+	Inherits System.Windows.Forms.Form
+	
+	Private lblIdx As Short
+	Private txtIdx As Short
+	Private pwdIdx As Short
+	
+	Public Sub New()
+		MyBase.New()
+		' When DefInstance is building the form, the constructor stores itself as the default
+		' instance.
+		If m_vb6FormDefInstance Is Nothing Then
+			If m_InitializingDefInstance Then
+				m_vb6FormDefInstance = Me
+			Else
+				' EntryPoint can be Nothing, for example when the assembly has no entry point. The
+				' empty Catch then leaves the default instance unset.
+				Try 
+					'For the start-up form, the first instance created is the default instance.
+					If System.Reflection.Assembly.GetExecutingAssembly.EntryPoint.DeclaringType Is Me.GetType Then
+						m_vb6FormDefInstance = Me
+					End If
+				Catch
+				End Try
+			End If
+		End If
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+
+#Region "Upgrade Support "
+	Private Shared m_vb6FormDefInstance As frmEmulation
+	Private Shared m_InitializingDefInstance As Boolean
+	Public Shared Property DefInstance() As frmEmulation
+		Get
+			' A disposed default instance is replaced with a new form on the next access.
+			If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
+				m_InitializingDefInstance = True
+				m_vb6FormDefInstance = New frmEmulation()
+				m_InitializingDefInstance = False
+			End If
+			DefInstance = m_vb6FormDefInstance
+		End Get
+		Set
+			m_vb6FormDefInstance = Value
+		End Set
+	End Property
+#End Region
+	
+    ''' <summary>
+    ''' Buttons are one ButtonArray, and GetIndex returns the index given to the sender with
+    ''' SetIndex.
+    ''' </summary>
+    Private Sub btnAidKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnAidKey.Click
+        Dim index As Short = btnAidKey.GetIndex(eventSender)
+        Dim i As Integer
+        Dim C As System.Windows.Forms.Control = New System.Windows.Forms.Control
+        Dim F As Quadator.ITNBXFields
+        F = Telnet.HostFields
+        Try
+            For i = 0 To frameDisplay.Controls.Count - 1
+                C = frameDisplay.Controls.Item(i)
+                ' And is not short-circuiting, so HostFields.Items(C.Tag) is evaluated for every
+                ' control in the panel, labels included. Each one must carry a valid field index
+                ' in Tag.
+                If TypeOf C Is System.Windows.Forms.TextBox And Telnet.HostFields.Items(C.Tag).Editable Then
+                    'UPGRADE_WARNING: Couldn't resolve default property of object C.Tag. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+                    Telnet.HostFields.Items(C.Tag).Data = C.Text
+                End If
+            Next
+            ' Field data is written back above before AidKey is set, so the key goes out with the
+            ' edited values. The case values are the indexes given by SetIndex in the designer, so
+            ' changing a button's index changes the key it sends.
+            Select Case index
+                Case 0
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F1
+                Case 1
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F2
+                Case 2
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F3
+                Case 3
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F4
+                Case 4
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F5
+                Case 5
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F6
+                Case 6
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F7
+                Case 7
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F8
+                Case 8
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F9
+                Case 9
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F10
+                Case 10
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F11
+                Case 11
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F12
+                Case 12
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F13
+                Case 13
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F14
+                Case 14
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F15
+                Case 15
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F16
+                Case 16
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F17
+                Case 17
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F18
+                Case 18
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F19
+                Case 19
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F20
+                Case 20
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F21
+                Case 21
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F22
+                Case 22
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F23
+                Case 23
+                    Telnet.AidKey = Quadator.TNBXAID.AID_F24
+                Case 24
+                    Telnet.AidKey = Quadator.TNBXAID.AID_ENTER
+                Case 25
+                    Telnet.AidKey = Quadator.TNBXAID.AID_CLEAR_SCR
+                Case 26
+                    Telnet.AidKey = Quadator.TNBXAID.AID_ROLLUP
+                Case 27
+                    Telnet.AidKey = Quadator.TNBXAID.AID_ROLLDOWN
+                Case 28
+                    Telnet.AidKey = Quadator.TNBXAID.AID_RIGHTARROW
+                Case 29
+                    Telnet.AidKey = Quadator.TNBXAID.AID_HELP
+                Case 30
+                    Telnet.AidKey = Quadator.TNBXAID.AID_PRINT
+                Case 31
+                    Telnet.AidKey = Quadator.TNBXAID.AID_ATTENTION
+                Case 32
+                    Telnet.AidKey = Quadator.TNBXAID.AID_UP
+                Case 33
+                    Telnet.AidKey = Quadator.TNBXAID.AID_DOWN
+                Case 34
+                    Telnet.AidKey = Quadator.TNBXAID.AID_LEFT
+                Case 35
+                    Telnet.AidKey = Quadator.TNBXAID.AID_RIGHT
+                Case Else
+                    Telnet.AidKey = 0
+            End Select
+        Catch ex As Exception
+            ' Any failure while copying fields or sending the key ends the session.
+            MsgBox(ex.Message)
+            Telnet.Disconnect()
+        End Try
+    End Sub
+
+    Private Sub cmdConnect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdConnect.Click
+        ' The button is re-enabled only by the OnConnectionFail or OnDisconnect events.
+        cmdConnect.Enabled = False
+        With Telnet
+            .Host = Me.cboHost.Text
+            ' SelectedText is the highlighted part of the combo's edit text, not the selected list
+            ' item.
+            .ConversionTable = Me.cboCodePage.SelectedText
+            .Connect()
+        End With
+    End Sub
+
+    Private Sub cmdDisconnect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDisconnect.Click
+        With Telnet
+            ' Both here and in OnDisconnect the panel is cleared, so a disconnect from either side
+            ' leaves no stale fields.
+            If .IsConnected Then
+                Call FreePanel()
+                .Disconnect()
+            End If
+        End With
+    End Sub
+
+
+    Sub FreePanel()
+        'Cleanup 5250 Display Panel
+        Me.frameDisplay.Controls.Clear()
+    End Sub
+
+    Private Sub cmdAbout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAbout.Click
+        Telnet.AboutBox()
+    End Sub
+
+	Private Sub cmdSendKeys_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSendKeys.Click
+        Dim ks As String
+        ks = InputBox("Type a key sequence:", "SendKeys")
+        ' InputBox returns an empty string on Cancel, so cancelling and an empty entry both send
+        ' nothing.
+        If ks <> "" Then
+            With Telnet
+                Call .SendKeys(ks)
+            End With
+        End If
+    End Sub
+
+	Private Sub cmdChangePos_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChangePos.Click
+        Dim pn As String
+        ' The prompt is prefilled with the current cursor position.
+        pn = InputBox("Enter a new cursor position to change to:", "Cursor Position", CStr(Telnet.EditFields.CursorPos))
+        If pn <> "" Then
+            ' IsNumeric also accepts decimals, which CShort rounds to even, so 12.5 becomes 12.
+            ' Values outside the Short range raise an OverflowException.
+            If IsNumeric(pn) Then
+                Telnet.EditFields.CursorPos = CShort(pn)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' cboCodePage is Sorted in the designer, so the list shows alphabetically whatever order the
+    ''' items are added in. Several entries share the same number.
+    ''' </summary>
+    Private Sub frmEmulation_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        ' Populate code page list. 
+        ' A reference to the list box
+        With Me.cboCodePage
+            ' Add strings to the ListBox.
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Australia", 37))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Belgium", 500))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Canada", 37))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("CzechRepublic", 2975))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Denmark", 277))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Finland", 278))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("France", 297))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Germany", 273))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Greece", 423))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Greece2", 875))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Italy", 280))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("LatinAmerica", 284))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Netherlands", 37))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Norway", 277))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Poland", 2978))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Portugal", 37))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Spain", 284))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Sweden", 278))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("SwitzerlandFrench", 500))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("SwitzerlandGerman", 1148))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("UnitedKingdom", 285))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("UnitedStates", 37))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("International", 850))
+        End With
+    End Sub
+
+    Private Sub Telnet_OnConnect(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnConnect
+        'UPGRADE_WARNING: Event cmdConnect.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdConnect.Enabled = False
+        'UPGRADE_WARNING: Event cmdDisconnect.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdDisconnect.Enabled = True
+        'UPGRADE_WARNING: Event cmdSendKeys.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdSendKeys.Enabled = True
+        'UPGRADE_WARNING: Event cmdChangePos.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdChangePos.Enabled = True
+        ' Panel 1 shows connection and session state and panel 2 shows the lock indicator. Both
+        ' are written from several Telnet events.
+        With StbConnStatus
+            'UPGRADE_WARNING: Couldn't resolve default property of object .Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+            .Panels(1).Text = "CONNECTED"
+            'UPGRADE_WARNING: Couldn't resolve default property of object .Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+            .Panels(2).Text = ""
+        End With
+    End Sub
+
+    Private Sub Telnet_OnConnectionFail(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnConnectionFail
+        'UPGRADE_WARNING: Event cmdConnect.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdConnect.Enabled = True
+        'UPGRADE_WARNING: Event cmdDisconnect.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdDisconnect.Enabled = False
+        'UPGRADE_WARNING: Event cmdSendKeys.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdSendKeys.Enabled = False
+        'UPGRADE_WARNING: Event cmdChangePos.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdChangePos.Enabled = False
+        With StbConnStatus
+            'UPGRADE_WARNING: Couldn't resolve default property of object .Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+            .Panels(1).Text = "CONNECTION FAILED"
+            'UPGRADE_WARNING: Couldn't resolve default property of object .Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+            .Panels(2).Text = ""
+        End With
+        ' The control counters return to zero only after a failed connection.
+        txtIdx = 0
+        lblIdx = 0
+        pwdIdx = 0
+    End Sub
+
+    Private Sub Telnet_OnDisconnect(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnDisconnect
+        'UPGRADE_WARNING: Event cmdConnect.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdConnect.Enabled = True
+        'UPGRADE_WARNING: Event cmdDisconnect.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdDisconnect.Enabled = False
+        'UPGRADE_WARNING: Event cmdSendKeys.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdSendKeys.Enabled = False
+        'UPGRADE_WARNING: Event cmdChangePos.Enabled may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
+        cmdChangePos.Enabled = False
+        FreePanel()
+        With Me.StbConnStatus.Panels
+            'UPGRADE_WARNING: Couldn't resolve default property of object .Item().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+            .Item(1).Text = "DISCONNECTED"
+        End With
+    End Sub
+
+	Private Sub Telnet_OnScreenChange(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnScreenChange
+        Dim NewFld As Quadator.TNBXField
+        Dim CurFld As Quadator.TNBXFields
+        Dim i As Short
+        Dim NewCtrlIdx As Short
+        Dim NewCtrl As System.Windows.Forms.Control
+        Dim charWidth As Short
+        Dim charHeight As Short
+
+        ' Each new screen overwrites whatever lock text panel 2 held.
+        StbConnStatus.Panels(2).Text = "X()"
+
+        charWidth = 8
+        charHeight = 16
+        ' Controls.Clear removes every child of frameDisplay, including the Telnet control that
+        ' the designer placed there, and does not dispose them.
+        Call FreePanel()
+        CurFld = Telnet.HostFields
+
+        For i = 0 To CurFld.Count - 1
+            NewFld = CurFld.Items(CShort(i))
+            If NewFld.Editable Then
+                If NewFld.Visible Then
+                    ' These Short counters are reset only in Telnet_OnConnectionFail, so they keep
+                    ' growing across screens and sessions. Past 32767 the addition raises an
+                    ' OverflowException.
+                    txtIdx = txtIdx + 1
+                    NewCtrlIdx = txtIdx
+                    NewCtrl = New System.Windows.Forms.TextBox
+                    ' MaxLength stops typing past the host field's length.
+                    CType(NewCtrl, System.Windows.Forms.TextBox).MaxLength = NewFld.Len()
+                    CType(NewCtrl, System.Windows.Forms.TextBox).BorderStyle = System.Windows.Forms.BorderStyle.None
+                    With NewCtrl
+                        ' Setting Parent adds the control to frameDisplay.Controls, which is the
+                        ' collection FreePanel clears and btnAidKey_Click scans.
+                        .Parent = Me.frameDisplay
+                        .Text = NewFld.Data
+                        .Visible = True
+                        .Enabled = True
+                    End With
+                Else
+                    ' An editable field that is not visible is shown as a masked box, so its data
+                    ' is still sent back but not displayed.
+                    pwdIdx = pwdIdx + 1
+                    NewCtrlIdx = pwdIdx
+                    NewCtrl = New System.Windows.Forms.TextBox
+                    CType(NewCtrl, System.Windows.Forms.TextBox).MaxLength = NewFld.Len()
+                    CType(NewCtrl, System.Windows.Forms.TextBox).PasswordChar = "*"c
+                    CType(NewCtrl, System.Windows.Forms.TextBox).BorderStyle = System.Windows.Forms.BorderStyle.None
+                    With NewCtrl
+                        .Parent = Me.frameDisplay
+                        .Text = NewFld.Data
+                        .Visible = True
+                        .Enabled = True
+                    End With
+                End If
+                ' With AutoSize off, the TextBox keeps the fixed 16 px height set below instead of
+                ' sizing itself to its font.
+                CType(NewCtrl, System.Windows.Forms.TextBox).AutoSize = False
+            Else
+                lblIdx = lblIdx + 1
+                NewCtrlIdx = lblIdx
+                NewCtrl = New System.Windows.Forms.Label
+                CType(NewCtrl, System.Windows.Forms.Label).AutoSize = False
+                With NewCtrl
+                    .Parent = Me.frameDisplay
+                    .Text = NewFld.Data
+                    .Visible = True
+                End With
+            End If
+
+            With NewCtrl
+                ' Tag holds the field's index in HostFields. btnAidKey_Click reads it back to copy
+                ' edited text into the same field, so it stays valid only until the next screen
+                ' change rebuilds the panel.
+                .Tag = i
+                .Height = charHeight
+                ' Columns are 1-based and 8 px wide. Column 1 gives Left = 8 and column 10 gives 8
+                ' + 72 = 80.
+                .Left = 8 + charWidth * (NewFld.Col - 1)
+                ' Row is multiplied by 17 px before the 1 is taken off, so row 1 lands at 8 + 17 -
+                ' 1 = 24 and row 2 at 8 + 34 - 1 = 41. Rows are 17 px apart while each control is
+                ' only 16 px high.
+                .Top = 8 + ((charHeight + 1) * NewFld.Row - 1)
+                ' Width covers the whole field, so a 10-character field is 80 px wide.
+                .Width = charWidth * NewFld.Len()
+            End With
+            If NewFld.Reverse Then
+                ' Field colors are OLE colors. In reverse image the field color becomes the
+                ' background and the text is drawn white.
+                NewCtrl.BackColor = System.Drawing.ColorTranslator.FromOle(NewFld.Color)
+                NewCtrl.ForeColor = System.Drawing.ColorTranslator.FromOle(CInt(&HFFFFFF))
+            Else
+                NewCtrl.ForeColor = System.Drawing.ColorTranslator.FromOle(NewFld.Color)
+            End If
+            'Set focus to editable area
+            If NewFld.Pos <= CurFld.CursorPos And (NewFld.Pos + NewFld.Len()) > CurFld.CursorPos Then
+                ' Focus goes to the field holding the cursor, where Pos <= CursorPos < Pos + Len.
+                ' For example, Pos 100 and Len 10 match cursor positions 100 to 109.
+                NewCtrl.Focus()
+            End If
+        Next i
+    End Sub
+
+
+	Private Sub Telnet_OnSessionState(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnSessionState
+        Dim SSS As String
+        Select Case Telnet.SessionState
+            Case Quadator.TNBXSS.SS_DISCONNECTED
+                SSS = "DISCONNECTED"
+            Case Quadator.TNBXSS.SS_SSCPLU
+                SSS = "SSCP-LU"
+            Case Quadator.TNBXSS.SS_LULU
+                SSS = "LU-LU"
+            ' Session states not listed here blank the panel.
+            Case Else
+                SSS = ""
+        End Select
+        'UPGRADE_WARNING: Couldn't resolve default property of object StbConnStatus.Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+        StbConnStatus.Panels(1).Text = SSS
+	End Sub
+	
+	Private Sub Telnet_OnSystemLock(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnSystemLock
+        'UPGRADE_WARNING: Couldn't resolve default property of object StbConnStatus.Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+        StbConnStatus.Panels(2).Text = "X-WAIT"
+	End Sub
+	
+	Private Sub Telnet_OnSystemUnLock(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnSystemUnLock
+        'UPGRADE_WARNING: Couldn't resolve default property of object StbConnStatus.Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+        StbConnStatus.Panels(2).Text = ""
+	End Sub
+End Class
+End Namespace

@@ -1,0 +1,10 @@
+using System.Runtime.InteropServices;
+
+namespace Quadator;
+
+/// <summary>
+/// Handler for the 3287 OnStartDocument event.
+/// </summary>
+[ComVisible(false)]
+[TypeLibType(16)]
+public delegate void IRenvinia3287XEvents_OnStartDocumentEventHandler();

@@ -1,0 +1,10 @@
+using System.Runtime.InteropServices;
+
+namespace Quadator;
+
+/// <summary>
+/// Handler for the 3812 OnConnect event.
+/// </summary>
+[ComVisible(false)]
+[TypeLibType(16)]
+public delegate void IRenvinia3812XEvents_OnConnectEventHandler();

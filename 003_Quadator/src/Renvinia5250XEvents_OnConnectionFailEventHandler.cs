@@ -1,0 +1,10 @@
+using System.Runtime.InteropServices;
+
+namespace Quadator;
+
+/// <summary>
+/// Handler for OnConnectionFail; not exposed to COM itself.
+/// </summary>
+[TypeLibType(16)]
+[ComVisible(false)]
+public delegate void ITNBXEvents_OnConnectionFailEventHandler();

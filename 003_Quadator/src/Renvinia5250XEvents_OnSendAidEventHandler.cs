@@ -1,0 +1,10 @@
+using System.Runtime.InteropServices;
+
+namespace Quadator;
+
+/// <summary>
+/// Handler for OnSendAid; not exposed to COM itself.
+/// </summary>
+[ComVisible(false)]
+[TypeLibType(16)]
+public delegate void ITNBXEvents_OnSendAidEventHandler();
