@@ -12,15 +12,17 @@ namespace AxQuadator {
         }
     }
     
+    public delegate bool IRenviniaXAidHookEvents_OnAidKeyEventHandler(object sender, IRenviniaXAidHookEvents_OnAidKeyEvent e);
+    
     /// <summary>
     /// Re-raises COM action-key callbacks on the parent control. The parent is not null-checked, so
     /// a null one fails at the first callback.
     /// </summary>
     public class AxRenviniaXAidHookEventMulticaster : Quadator.IRenviniaXAidHookEvents {
         
-        private AidHookControl parent;
+        private AxRenviniaXAidHook parent;
         
-        public AxRenviniaXAidHookEventMulticaster(AidHookControl parent) {
+        public AxRenviniaXAidHookEventMulticaster(AxRenviniaXAidHook parent) {
             this.parent = parent;
         }
         

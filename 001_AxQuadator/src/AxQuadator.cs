@@ -10,6 +10,7 @@ using System.Runtime.InteropServices;
 using System.Security.Permissions;
 using System.Windows.Forms;
 using System.Windows.Forms.Design;
+using Font = System.Drawing.Font;
 
 namespace AxQuadator
 {

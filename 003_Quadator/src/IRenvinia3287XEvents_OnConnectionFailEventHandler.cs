@@ -6,5 +6,4 @@ namespace Quadator;
 /// Handler for the 3287 OnConnectionFail event.
 /// </summary>
 [ComVisible(false)]
-[TypeLibType(16)]
 public delegate void IRenvinia3287XEvents_OnConnectionFailEventHandler();

@@ -6,5 +6,4 @@ namespace Quadator;
 /// Handler for the 3287 OnEndDocument event.
 /// </summary>
 [ComVisible(false)]
-[TypeLibType(16)]
 public delegate void IRenvinia3287XEvents_OnEndDocumentEventHandler();

@@ -6,5 +6,4 @@ namespace Quadator;
 /// Handler for the 3812 OnConnect event.
 /// </summary>
 [ComVisible(false)]
-[TypeLibType(16)]
 public delegate void IRenvinia3812XEvents_OnConnectEventHandler();

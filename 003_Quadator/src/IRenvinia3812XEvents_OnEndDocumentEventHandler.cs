@@ -5,6 +5,5 @@ namespace Quadator;
 /// <summary>
 /// Handler for the 3812 OnEndDocument event.
 /// </summary>
-[TypeLibType(16)]
 [ComVisible(false)]
 public delegate void IRenvinia3812XEvents_OnEndDocumentEventHandler();

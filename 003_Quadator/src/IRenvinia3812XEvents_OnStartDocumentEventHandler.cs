@@ -6,5 +6,4 @@ namespace Quadator;
 /// Handler for the 3812 OnStartDocument event.
 /// </summary>
 [ComVisible(false)]
-[TypeLibType(16)]
 public delegate void IRenvinia3812XEvents_OnStartDocumentEventHandler();

@@ -40,4 +40,31 @@ public interface IRenviniaXAidHook
 	[DispId(202)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
 	void SetControlHandle([In] int Value);
+
+	[DispId(37)]
+	bool Active { get; set; }
+
+	[DispId(39)]
+	string KbdFile { get; set; }
+
+	[DispId(41)]
+	RENVINIAKbdKind KbdKind { get; set; }
+
+	[DispId(4)]
+	object Mapping5250 { get; set; }
+
+	[DispId(5)]
+	object Mapping3270 { get; set; }
+
+	[DispId(6)]
+	object ProfilesControl { set; }
+
+	[DispId(7)]
+	string Profile { get; set; }
+
+	[DispId(1)]
+	int HWND { get; set; }
+
+	[DispId(2)]
+	string SubKey { get; set; }
 }

@@ -135,5 +135,39 @@ namespace Quadator
         [DispId(305)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string GetData([In()] int Row, [In()] int Col, [In()] int Len);
+            
+        [DispId(10)]
+        string Host { get; set; }
+        
+        [DispId(106)]
+        int Port { get; set; }
+        
+        [DispId(8)]
+        TNBXFields HostFields { get; }
+        
+        [DispId(9)]
+        TNBXFields EditFields { get; }
+        
+        [DispId(11)]
+        string ConnectionName { get; set; }
+        
+        /// <summary>
+        /// Takes the profiles control that keeps the named connections.
+        /// </summary>
+        [DispId(120)]
+        object ProfilesControl { set; }
+        
+        [DispId(121)]
+        string SubKey { get; set; }
+        
+        [DispId(122)]
+        string LastErrMsg { get; }
+        
+        /// <summary>
+        /// Text of one screen row, counted from 1.
+        /// </summary>
+        [DispId(7)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string get_ScreenRow([In()] int Index);
     }
 }

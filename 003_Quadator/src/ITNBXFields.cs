@@ -15,4 +15,17 @@ public interface ITNBXFields
 	[DispId(4)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
 	void Lock();
+
+	/// <summary>
+	/// Takes a field number counted from 0, or a position written "R&lt;row&gt;C&lt;col&gt;".
+	/// </summary>
+	[DispId(0)]
+	[MethodImpl(MethodImplOptions.InternalCall)]
+	TNBXField get_Items([In] [MarshalAs(UnmanagedType.Struct)] object Index);
+
+	[DispId(1)]
+	int Count { get; }
+
+	[DispId(2)]
+	int CursorPos { get; set; }
 }

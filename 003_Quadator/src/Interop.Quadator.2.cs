@@ -61,6 +61,18 @@ namespace Quadator
         /// </summary>
         [DispId(0xca)]
         void SetControlHandle([In] int Value);
+        [DispId(15)]
+        object TelnetControl { set; }
+        /// <summary>
+        /// Returns the trace control that was set.
+        /// </summary>
+        [DispId(16)]
+        object TraceControl { get; set; }
+        /// <summary>
+        /// Milliseconds a wait with a TimeOut of 0 or less waits at most.
+        /// </summary>
+        [DispId(17)]
+        int EmptyScreenDelay { get; set; }
     }
 
     /// <summary>
@@ -90,6 +102,8 @@ namespace Quadator
         void ShowTrace();
         [DispId(0xcc)]
         void HideTrace();
+        [DispId(2)]
+        object TelnetControl { set; }
     }
 
     /// <summary>
@@ -158,6 +172,35 @@ namespace Quadator
         [DispId(0x131)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string GetData([In] int Row, [In] int Col, [In] int Len);
+        [DispId(10)]
+        public virtual extern string Host { get; set; }
+        [DispId(106)]
+        public virtual extern int Port { get; set; }
+        [DispId(8)]
+        public virtual extern TNBXFields HostFields { get; }
+        [DispId(9)]
+        public virtual extern TNBXFields EditFields { get; }
+        [DispId(11)]
+        public virtual extern string ConnectionName { get; set; }
+        [DispId(120)]
+        public virtual extern object ProfilesControl { set; }
+        [DispId(121)]
+        public virtual extern string SubKey { get; set; }
+        [DispId(122)]
+        public virtual extern string LastErrMsg { get; }
+        [DispId(7)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_ScreenRow([In] int Index);
+        public virtual extern event ITNBXEvents_OnMessageWaitingOffEventHandler OnMessageWaitingOff;
+        public virtual extern event ITNBXEvents_OnMessageWaitingOnEventHandler OnMessageWaitingOn;
+        public virtual extern event ITNBXEvents_OnSendAidEventHandler OnSendAid;
+        public virtual extern event ITNBXEvents_OnSystemUnLockEventHandler OnSystemUnLock;
+        public virtual extern event ITNBXEvents_OnSystemLockEventHandler OnSystemLock;
+        public virtual extern event ITNBXEvents_OnScreenChangeEventHandler OnScreenChange;
+        public virtual extern event ITNBXEvents_OnSessionStateEventHandler OnSessionState;
+        public virtual extern event ITNBXEvents_OnDisconnectEventHandler OnDisconnect;
+        public virtual extern event ITNBXEvents_OnConnectionFailEventHandler OnConnectionFail;
+        public virtual extern event ITNBXEvents_OnConnectEventHandler OnConnect;
     }
 
     /// <summary>
@@ -223,6 +266,102 @@ namespace Quadator
         [DispId(0x12f)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string GetScreenText(int StartPos = 0, int EndPos = 0, bool Attr = true, bool Eab = true);
+        [DispId(10)]
+        public virtual extern string Host { get; set; }
+        [DispId(8)]
+        public virtual extern TNBXFields HostFields { get; }
+        [DispId(9)]
+        public virtual extern TNBXFields EditFields { get; }
+        [DispId(5)]
+        public virtual extern int Cols { get; }
+        [DispId(6)]
+        public virtual extern int Rows { get; }
+        [DispId(11)]
+        public virtual extern string ConnectionName { get; set; }
+        [DispId(12)]
+        public virtual extern TNBXAID AidKey { get; set; }
+        [DispId(14)]
+        public virtual extern int ScreenId { get; }
+        [DispId(15)]
+        public virtual extern TNBXSS SessionState { get; }
+        [DispId(17)]
+        public virtual extern bool IsLocked { get; }
+        [DispId(106)]
+        public virtual extern int Port { get; set; }
+        [DispId(107)]
+        public virtual extern bool Debug { get; set; }
+        [DispId(108)]
+        public virtual extern string DebugDir { get; set; }
+        [DispId(109)]
+        public virtual extern string ConversionTable { get; set; }
+        [DispId(110)]
+        public virtual extern string Location { get; set; }
+        [DispId(112)]
+        public virtual extern int XLockDelay { get; set; }
+        [DispId(101)]
+        public virtual extern string UserId { get; set; }
+        [DispId(102)]
+        public virtual extern string Password { get; set; }
+        [DispId(113)]
+        public virtual extern string DeviceName { get; set; }
+        [DispId(103)]
+        public virtual extern string RandomSeed { get; }
+        [DispId(114)]
+        public virtual extern RENVINIA5250XTT TerminalType { get; set; }
+        [DispId(115)]
+        public virtual extern TNBXCP CodePage { get; set; }
+        [DispId(118)]
+        public virtual extern object ProfilesControl { set; }
+        [DispId(119)]
+        public virtual extern string SubKey { get; set; }
+        [DispId(120)]
+        public virtual extern string LastErrMsg { get; }
+        [DispId(122)]
+        public virtual extern bool KeepAlive { get; set; }
+        [DispId(19)]
+        public virtual extern bool ExcludeEmptyFields { get; set; }
+        [DispId(301)]
+        public virtual extern bool SSL { get; set; }
+        [DispId(304)]
+        public virtual extern string SSLCertFile { get; set; }
+        [DispId(305)]
+        public virtual extern string SSLCertPassword { get; set; }
+        [DispId(306)]
+        public virtual extern string SSLKeyFile { get; set; }
+        [DispId(307)]
+        public virtual extern string SSLRootCertFile { get; set; }
+        [DispId(308)]
+        public virtual extern bool SSLDisplay { get; set; }
+        [DispId(309)]
+        public virtual extern bool SSLAcceptSelfSigned { get; set; }
+        [DispId(310)]
+        public virtual extern bool SSLAcceptExpired { get; set; }
+        [DispId(311)]
+        public virtual extern bool SSLAcceptNotYetValid { get; set; }
+        [DispId(312)]
+        public virtual extern bool SSLAcceptInvalid { get; set; }
+        [DispId(313)]
+        public virtual extern bool SSLAcceptInvalidCA { get; set; }
+        [DispId(314)]
+        public virtual extern bool SSLEnableDialogs { get; set; }
+        [DispId(315)]
+        public virtual extern TNBSSLMethod SSLMethod { get; set; }
+        [DispId(7)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_ScreenRow([In] int Index);
+        [DispId(20)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string DisplayText([In] int Row, [In] int Col, [In] int Len);
+        public virtual extern event ITNBXEvents_OnMessageWaitingOffEventHandler OnMessageWaitingOff;
+        public virtual extern event ITNBXEvents_OnMessageWaitingOnEventHandler OnMessageWaitingOn;
+        public virtual extern event ITNBXEvents_OnSendAidEventHandler OnSendAid;
+        public virtual extern event ITNBXEvents_OnSystemUnLockEventHandler OnSystemUnLock;
+        public virtual extern event ITNBXEvents_OnSystemLockEventHandler OnSystemLock;
+        public virtual extern event ITNBXEvents_OnScreenChangeEventHandler OnScreenChange;
+        public virtual extern event ITNBXEvents_OnSessionStateEventHandler OnSessionState;
+        public virtual extern event ITNBXEvents_OnDisconnectEventHandler OnDisconnect;
+        public virtual extern event ITNBXEvents_OnConnectionFailEventHandler OnConnectionFail;
+        public virtual extern event ITNBXEvents_OnConnectEventHandler OnConnect;
     }
 
     [Guid("C06CECEA-BC79-4057-B3E5-46210CCBF208")]
@@ -395,6 +534,12 @@ namespace Quadator
     {
         [DispId(4)]
         public virtual extern void Lock();
+        [DispId(0)]
+        public virtual extern TNBXField get_Items([In, MarshalAs(UnmanagedType.Struct)] object Index);
+        [DispId(1)]
+        public virtual extern int Count { get; }
+        [DispId(2)]
+        public virtual extern int CursorPos { get; set; }
     }
 
     /// <summary>

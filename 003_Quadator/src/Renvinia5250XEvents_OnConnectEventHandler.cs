@@ -6,5 +6,4 @@ namespace Quadator;
 /// Handler for OnConnect; not exposed to COM itself.
 /// </summary>
 [ComVisible(false)]
-[TypeLibType(16)]
 public delegate void ITNBXEvents_OnConnectEventHandler();

@@ -5,6 +5,5 @@ namespace Quadator;
 /// <summary>
 /// Handler for OnMessageWaitingOff; not exposed to COM itself.
 /// </summary>
-[TypeLibType(16)]
 [ComVisible(false)]
 public delegate void ITNBXEvents_OnMessageWaitingOffEventHandler();

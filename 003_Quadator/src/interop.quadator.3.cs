@@ -74,6 +74,12 @@ namespace Quadator
         /// </summary>
         [DispId(0xca), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetControlHandle([In] int Value);
+        [DispId(15)]
+        public virtual extern object TelnetControl { set; }
+        [DispId(16)]
+        public virtual extern object TraceControl { get; set; }
+        [DispId(17)]
+        public virtual extern int EmptyScreenDelay { get; set; }
     }
 
     /// <summary>
@@ -105,6 +111,8 @@ namespace Quadator
         public virtual extern void ShowTrace();
         [DispId(0xcc), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void HideTrace();
+        [DispId(2)]
+        public virtual extern object TelnetControl { set; }
     }
     /// <summary>
     /// Every enum below carries its own GUID and explicit values, because these numbers are what
