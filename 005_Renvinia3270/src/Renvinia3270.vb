@@ -139,6 +139,7 @@ Public Class Renvinia3270
             ' The name prompt appears only when recording stops.
             RenviniaXMacro1.StopRecording(GetMacroFilename)
         ElseIf e.Button Is tbRunMacro Then
+            RenviniaXMacro1.StartPlaying(GetMacroFilename)
         ElseIf e.Button Is tbReceive Then
             RenviniaXIndFile1.Receive()
         ElseIf e.Button Is tbSend Then
@@ -159,7 +160,7 @@ Public Class Renvinia3270
 #End Region
 
 #Region " Telnet events "
-    Private Sub Telnet_OnConnect(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Telnet_OnConnect(ByVal sender As Object, ByVal e As System.EventArgs) Handles Telnet.OnConnect
         With tbConnect
             .Enabled = True
             .Pushed = True
@@ -168,7 +169,7 @@ Public Class Renvinia3270
         SetButtonState(True)
     End Sub
 
-    Private Sub Telnet_OnConnectionFail(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Telnet_OnConnectionFail(ByVal sender As Object, ByVal e As System.EventArgs) Handles Telnet.OnConnectionFail
         With tbConnect
             .Enabled = True
             .Pushed = False
@@ -179,7 +180,7 @@ Public Class Renvinia3270
         MsgBox("Connection failed: " & Telnet.LastErrMsg, MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical)
     End Sub
 
-    Private Sub Telnet_OnDisconnect(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Telnet_OnDisconnect(ByVal sender As Object, ByVal e As System.EventArgs) Handles Telnet.OnDisconnect
         With tbConnect
             .Enabled = True
             .Pushed = False
