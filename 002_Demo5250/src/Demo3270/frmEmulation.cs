@@ -1011,15 +1011,15 @@ public System.Windows.Forms.ToolTip ToolTip1;
 		{
 			string SessionState;
 			// Any other session state shows a blank status.
-			if( Telnet.SessionState == TNBXSS.SSDisconnected )
+			if( Telnet.SessionState == TNBXSS.ssNoSession )
 			{
 				SessionState = "DISCONNECTED";
 			}
-			else if( Telnet.SessionState == TNBXSS.SSSSCPLU )
+			else if( Telnet.SessionState == TNBXSS.ssSscpLu )
 			{
 				SessionState = "SSCP-LU";
 			}
-			else if( Telnet.SessionState == TNBXSS.SSLU_LU )
+			else if( Telnet.SessionState == TNBXSS.ssLuLu )
 			{
 				SessionState = "LU-LU";
 			}
