@@ -66,9 +66,9 @@ Friend Class frmEmulation
                 ' And is not short-circuiting, so HostFields.Items(C.Tag) is evaluated for every
                 ' control in the panel, labels included. Each one must carry a valid field index
                 ' in Tag.
-                If TypeOf C Is System.Windows.Forms.TextBox And Telnet.HostFields.Items(C.Tag).Editable Then
+                If TypeOf C Is System.Windows.Forms.TextBox And Telnet.HostFields.get_Items(C.Tag).Editable Then
                     'UPGRADE_WARNING: Couldn't resolve default property of object C.Tag. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-                    Telnet.HostFields.Items(C.Tag).Data = C.Text
+                    Telnet.HostFields.get_Items(C.Tag).Data = C.Text
                 End If
             Next
             ' Field data is written back above before AidKey is set, so the key goes out with the
@@ -76,77 +76,77 @@ Friend Class frmEmulation
             ' changing a button's index changes the key it sends.
             Select Case index
                 Case 0
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F1
+                    Telnet.AidKey = Quadator.TNBXAID.akPF1
                 Case 1
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F2
+                    Telnet.AidKey = Quadator.TNBXAID.akPF2
                 Case 2
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F3
+                    Telnet.AidKey = Quadator.TNBXAID.akPF3
                 Case 3
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F4
+                    Telnet.AidKey = Quadator.TNBXAID.akPF4
                 Case 4
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F5
+                    Telnet.AidKey = Quadator.TNBXAID.akPF5
                 Case 5
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F6
+                    Telnet.AidKey = Quadator.TNBXAID.akPF6
                 Case 6
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F7
+                    Telnet.AidKey = Quadator.TNBXAID.akPF7
                 Case 7
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F8
+                    Telnet.AidKey = Quadator.TNBXAID.akPF8
                 Case 8
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F9
+                    Telnet.AidKey = Quadator.TNBXAID.akPF9
                 Case 9
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F10
+                    Telnet.AidKey = Quadator.TNBXAID.akPF10
                 Case 10
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F11
+                    Telnet.AidKey = Quadator.TNBXAID.akPF11
                 Case 11
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F12
+                    Telnet.AidKey = Quadator.TNBXAID.akPF12
                 Case 12
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F13
+                    Telnet.AidKey = Quadator.TNBXAID.akPF13
                 Case 13
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F14
+                    Telnet.AidKey = Quadator.TNBXAID.akPF14
                 Case 14
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F15
+                    Telnet.AidKey = Quadator.TNBXAID.akPF15
                 Case 15
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F16
+                    Telnet.AidKey = Quadator.TNBXAID.akPF16
                 Case 16
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F17
+                    Telnet.AidKey = Quadator.TNBXAID.akPF17
                 Case 17
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F18
+                    Telnet.AidKey = Quadator.TNBXAID.akPF18
                 Case 18
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F19
+                    Telnet.AidKey = Quadator.TNBXAID.akPF19
                 Case 19
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F20
+                    Telnet.AidKey = Quadator.TNBXAID.akPF20
                 Case 20
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F21
+                    Telnet.AidKey = Quadator.TNBXAID.akPF21
                 Case 21
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F22
+                    Telnet.AidKey = Quadator.TNBXAID.akPF22
                 Case 22
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F23
+                    Telnet.AidKey = Quadator.TNBXAID.akPF23
                 Case 23
-                    Telnet.AidKey = Quadator.TNBXAID.AID_F24
+                    Telnet.AidKey = Quadator.TNBXAID.akPF24
                 Case 24
-                    Telnet.AidKey = Quadator.TNBXAID.AID_ENTER
+                    Telnet.AidKey = Quadator.TNBXAID.akEnter
                 Case 25
-                    Telnet.AidKey = Quadator.TNBXAID.AID_CLEAR_SCR
+                    Telnet.AidKey = Quadator.TNBXAID.akClear
                 Case 26
-                    Telnet.AidKey = Quadator.TNBXAID.AID_ROLLUP
+                    Telnet.AidKey = Quadator.TNBXAID.akPgUp
                 Case 27
-                    Telnet.AidKey = Quadator.TNBXAID.AID_ROLLDOWN
+                    Telnet.AidKey = Quadator.TNBXAID.akPgDown
                 Case 28
-                    Telnet.AidKey = Quadator.TNBXAID.AID_RIGHTARROW
+                    Telnet.AidKey = Quadator.TNBXAID.akPgRight
                 Case 29
-                    Telnet.AidKey = Quadator.TNBXAID.AID_HELP
+                    Telnet.AidKey = Quadator.TNBXAID.akHelp
                 Case 30
-                    Telnet.AidKey = Quadator.TNBXAID.AID_PRINT
+                    Telnet.AidKey = Quadator.TNBXAID.akPrint
                 Case 31
-                    Telnet.AidKey = Quadator.TNBXAID.AID_ATTENTION
+                    Telnet.AidKey = Quadator.TNBXAID.akATTN
                 Case 32
-                    Telnet.AidKey = Quadator.TNBXAID.AID_UP
+                    Telnet.AidKey = Quadator.TNBXAID.akPgUp
                 Case 33
-                    Telnet.AidKey = Quadator.TNBXAID.AID_DOWN
+                    Telnet.AidKey = Quadator.TNBXAID.akPgDown
                 Case 34
-                    Telnet.AidKey = Quadator.TNBXAID.AID_LEFT
+                    Telnet.AidKey = Quadator.TNBXAID.akPgLeft
                 Case 35
-                    Telnet.AidKey = Quadator.TNBXAID.AID_RIGHT
+                    Telnet.AidKey = Quadator.TNBXAID.akPgRight
                 Case Else
                     Telnet.AidKey = 0
             End Select
@@ -326,7 +326,7 @@ Friend Class frmEmulation
         CurFld = Telnet.HostFields
 
         For i = 0 To CurFld.Count - 1
-            NewFld = CurFld.Items(CShort(i))
+            NewFld = CurFld.get_Items(CShort(i))
             If NewFld.Editable Then
                 If NewFld.Visible Then
                     ' These Short counters are reset only in Telnet_OnConnectionFail, so they keep
@@ -414,11 +414,11 @@ Friend Class frmEmulation
 	Private Sub Telnet_OnSessionState(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnSessionState
         Dim SSS As String
         Select Case Telnet.SessionState
-            Case Quadator.TNBXSS.SS_DISCONNECTED
+            Case Quadator.TNBXSS.ssNoSession
                 SSS = "DISCONNECTED"
-            Case Quadator.TNBXSS.SS_SSCPLU
+            Case Quadator.TNBXSS.ssSscpLu
                 SSS = "SSCP-LU"
-            Case Quadator.TNBXSS.SS_LULU
+            Case Quadator.TNBXSS.ssLuLu
                 SSS = "LU-LU"
             ' Session states not listed here blank the panel.
             Case Else
