@@ -167,7 +167,7 @@ namespace HostStub
 		}
 
 		// An input field; the cursor goes to the first one added.
-		public Screen Input(int row, int col, int len, string flags = "E", int color = White)
+		public Screen Input(int row, int col, int len, string flags = "E", int color = Green)
 		{
 			if (!Fields.Any(f => f.Flags.Contains("E")))
 			{
