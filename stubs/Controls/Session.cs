@@ -141,8 +141,10 @@ namespace ControlStubs
 			}
 			catch (IOException ex)
 			{
-				// The host closed the session (a sign-off) or stopped answering.
+				// The host closed the session (a sign-off) or stopped answering: the lock ends with it.
 				LastErrMsg = ex.Message;
+				IsLocked = false;
+				events.Raise(s => s.OnSystemUnLock());
 				Disconnect();
 				return;
 			}

@@ -161,7 +161,7 @@ Partial Class frmEmulation
         '
         Me.cmdAbout.BackColor = System.Drawing.SystemColors.Control
         Me.cmdAbout.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdAbout.Enabled = False
+        Me.cmdAbout.Enabled = True
         Me.cmdAbout.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdAbout.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdAbout.Location = New System.Drawing.Point(408, 16)
