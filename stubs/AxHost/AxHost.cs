@@ -168,6 +168,8 @@ namespace AxQuadator
 				face.Dock = DockStyle.Fill;
 				Controls.Add(face);
 			}
+			else
+				Visible = false; // a control unseen at run time
 			AttachInterfaces();
 			CreateSink();
 		}

@@ -4,6 +4,7 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Runtime.InteropServices.ComTypes;
+using Quadator;
 
 namespace ControlStubs
 {
@@ -70,5 +71,30 @@ namespace ControlStubs
 		{
 			return control is AxQuadator.AxHost host ? host.GetOcx() : control;
 		}
+	}
+
+	/// <summary>
+	/// A sink that a stand-in advises on the session it is linked to, to follow its events by name.
+	/// </summary>
+	public sealed class SessionSink : ITNBXEvents
+	{
+		private readonly Action<string> on;
+
+		public SessionSink(object session, Action<string> on)
+		{
+			this.on = on;
+			new AxQuadator.AxHost.ConnectionPointCookie(session, this, typeof(ITNBXEvents));
+		}
+
+		public void OnConnect() => on(nameof(OnConnect));
+		public void OnConnectionFail() => on(nameof(OnConnectionFail));
+		public void OnDisconnect() => on(nameof(OnDisconnect));
+		public void OnSessionState() => on(nameof(OnSessionState));
+		public void OnScreenChange() => on(nameof(OnScreenChange));
+		public void OnSystemLock() => on(nameof(OnSystemLock));
+		public void OnSystemUnLock() => on(nameof(OnSystemUnLock));
+		public void OnSendAid() => on(nameof(OnSendAid));
+		public void OnMessageWaitingOn() => on(nameof(OnMessageWaitingOn));
+		public void OnMessageWaitingOff() => on(nameof(OnMessageWaitingOff));
 	}
 }

@@ -60,7 +60,14 @@ namespace ControlStubs
 		public bool IsLocked { get; private set; }
 		public int Rows { get; private set; } = 24;
 		public int Cols { get; private set; } = 80;
-		public object ProfilesControl { set => Profiles = Wrapped.Behind(value); }
+		public object ProfilesControl
+		{
+			set
+			{
+				Profiles = Wrapped.Behind(value);
+				((ControlStubs.Profiles)Profiles).Kind = "connections";
+			}
+		}
 		public object Profiles { get; private set; }
 		public TNBXFields HostFields => new Fields(this, fields);
 		public TNBXFields EditFields => new Fields(this, fields.Where(f => f.Editable).ToList());
@@ -86,6 +93,13 @@ namespace ControlStubs
 				return;
 			try
 			{
+				// The connection named ConnectionName, when the profiles control keeps it, gives host and port.
+				string[] saved = ConnectionName == "" ? null : (Profiles as ControlStubs.Profiles)?.Load(SubKey, ConnectionName)?.Split('\n');
+				if (saved != null)
+				{
+					Host = saved[0];
+					Port = int.Parse(saved[1]);
+				}
 				string host = Host;
 				int port = Port;
 				Resolve(ref host, ref port);
@@ -195,6 +209,33 @@ namespace ControlStubs
 				row.Remove(field.Col - 1, text.Length).Insert(field.Col - 1, text);
 			}
 			return row.ToString();
+		}
+
+		/// <summary>
+		/// The connection editor: name, host and port, saved under the name in the profiles control.
+		/// The saved connection becomes the current one.
+		/// </summary>
+		public void ShowEditor(int HandleParent = 0)
+		{
+			string[] values = Prompt.Ask("Connection", new[] { "Name", "Host", "Port" }, ConnectionName, Host, Port.ToString());
+			if (values == null)
+				return;
+			int port = int.Parse(values[2]);
+			(Profiles as ControlStubs.Profiles)?.Save(SubKey, values[0], values[1] + "\n" + port);
+			ConnectionName = values[0];
+			Host = values[1];
+			Port = port;
+		}
+
+		/// <summary>
+		/// A file-transfer request (PUT or GET) and the host's one-line answer (FILE base64 or ERROR text).
+		/// </summary>
+		public string Transfer(string request)
+		{
+			if (!IsConnected())
+				throw new InvalidOperationException("Not connected to a host");
+			Write(request);
+			return Read();
 		}
 
 		public void AboutBox()
@@ -402,7 +443,6 @@ namespace ControlStubs
 		public int GetControlHandle() => throw new NotSupportedException();
 		public void SetControlHandle(int Value) => throw new NotSupportedException();
 		public bool ClassNameIs(string Name) => throw new NotSupportedException();
-		public void ShowEditor(int HandleParent = 0) => throw new NotSupportedException();
 		public void CloseEditor(bool ApplyChanges) => throw new NotSupportedException();
 		public void OnStartPage(ref object myScriptingContext) => throw new NotSupportedException();
 		public void OnEndPage() => throw new NotSupportedException();
