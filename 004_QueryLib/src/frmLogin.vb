@@ -24,7 +24,7 @@ Friend Class frmLogin
 				' Wait for the selection screen before writing R10C2, so the field is set on that
 				' screen.
 				Sync.WaitFor("KLSVSEL1", 0)
-				.EditFields.Items("R10C2").Data = "s"
+				.EditFields.get_Items("R10C2").Data = "s"
 				.SendAid("ENTER")
 				Sync.WaitForUnlock(0)
 				.SendAid("ENTER")

@@ -99,7 +99,7 @@ Friend Class frmQuery
 		With frmLogin.DefInstance.Telnet
 			' Typing "IND" in the row 24, column 16 field and pressing Enter returns the host to
 			' the list view.
-			.EditFields.Items("R24C16").Data = "IND"
+			.EditFields.get_Items("R24C16").Data = "IND"
 			.SendAid("ENTER")
 		End With
 		
@@ -121,7 +121,7 @@ Friend Class frmQuery
 		' Reads screen rows 4 to 20 and stops once an entry number reaches NextId, so entries from
 		' NextId onward are never listed.
 		While i <= 20 And (IdPref < NextId Or NextId = 0)
-			Value = Trim(frmLogin.DefInstance.Telnet.ScreenRow(i))
+			Value = Trim(frmLogin.DefInstance.Telnet.get_ScreenRow(i))
 			
 			If InStr(Value, " ") <> 0 Then
 				' The number before the first space is the entry number, e.g. "12 SMITH, JOHN"
@@ -224,7 +224,7 @@ Friend Class frmQuery
 		End If
 		
 		' Skip the fields above the starting row
-		Do While frmLogin.DefInstance.Telnet.HostFields.Items(Index).Row < StartRow
+		Do While frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Row < StartRow
 			Index = Index + 1
 		Loop
 		
@@ -234,14 +234,14 @@ Friend Class frmQuery
 		
 		' The header section ends at row 19 or at a field whose trimmed text is 78 characters or
 		' longer.
-		While frmLogin.DefInstance.Telnet.HostFields.Items(Index).Row < 19 And Len(Trim(frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data)) < 78
-			FieldValue = frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data
+		While frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Row < 19 And Len(Trim(frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data)) < 78
+			FieldValue = frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data
 			' Blank lines means: We are reading two data in the same columns
 			' so it is just a speration or it is end of details part
 			If StrComp(FieldValue, "") <> 0 Then
 				' Quit if we found data in column 2 (which means this is a Title or name)
 				' column 2 means: Bibliographic data wiht its field names in column 1 and its data in column 2
-				If frmLogin.DefInstance.Telnet.HostFields.Items(Index).Col = 2 Then
+				If frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Col = 2 Then
 					' If this is a Tag number (2 numbers) then this means: Add this Header Item to the collection
 					If StrComp(VB.Mid(FieldValue, Index, 1), " ") <> 0 Then
 						' There is a new Header Item
@@ -251,10 +251,10 @@ Friend Class frmQuery
 						' The value is the next host field. Index moves past it so it is not read
 						' again as a new item.
 						Index = Index + 1
-						Hi.Value = Trim(frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data)
+						Hi.Value = Trim(frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data)
 					Else
 						' It is part of the same title
-						FieldValue = Trim(frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data)
+						FieldValue = Trim(frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data)
 						If StrComp(FieldValue, "") <> 0 Then
 							Hi.Value = Hi.Value & vbNewLine & FieldValue
 						End If
@@ -274,24 +274,24 @@ Friend Class frmQuery
 		' Now it is time to analyze location part
 		' Check for location section (we start looking from the line following the last index
 		Index = Index + 1
-		FieldValue = Trim(frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data)
+		FieldValue = Trim(frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data)
 		
-		While frmLogin.DefInstance.Telnet.HostFields.Items(Index).Row < 19
+		While frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Row < 19
 			
-			FieldValue = frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data
+			FieldValue = frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data
 			
 			' If this is location tag then skip this line
 			If StrComp(FieldValue, "LOCATION:") = 0 Then
 				' Next line is a location information but it has information just for location
 				' It will not repeat any location information before the "CALL NUMBER" field
-				tmpRow = frmLogin.DefInstance.Telnet.HostFields.Items(Index).Row
+				tmpRow = frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Row
 				' Skips every remaining field on the same row as the "LOCATION:" label.
 				Do
 					Index = Index + 1
-				Loop While tmpRow = frmLogin.DefInstance.Telnet.HostFields.Items(Index).Row
+				Loop While tmpRow = frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Row
 			End If
 			
-			FieldValue = frmLogin.DefInstance.Telnet.HostFields.Items(Index).Data
+			FieldValue = frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Data
 			
 			If StrComp(Trim(FieldValue), "") <> 0 Then
 				If Not li Is Nothing Then fBookDetails.Add((li))
@@ -465,7 +465,7 @@ ErrorHandler:
 			End If
 			' Get the long info
 			With frmLogin.DefInstance.Telnet
-				.EditFields.Items("R24C16").Data = CStr(VB6.GetItemData(ListResult, n))
+				.EditFields.get_Items("R24C16").Data = CStr(VB6.GetItemData(ListResult, n))
 				.SendAid("ENTER")
 			End With
 			' Get the tag type search
