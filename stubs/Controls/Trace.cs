@@ -68,6 +68,7 @@ namespace ControlStubs
 		protected override void OnParentChanged(EventArgs e)
 		{
 			base.OnParentChanged(e);
+			Parent?.SendToBack(); // behind the form's other controls (an emulator screen), so only the window is seen
 			if (Parent != null)
 				Parent.VisibleChanged += (sender, args) =>
 				{
