@@ -12,9 +12,10 @@ Friend Class frmDetails
 #Region "Methods"
 
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
-		' Hides rather than closes, so the shared default instance survives and keeps its text.
-		' Any instance's button hides the default one.
-		DefInstance.Hide()
+		' Close ends the dialog: a form shown with ShowDialog is only hidden, so the shared default
+		' instance survives and keeps its text (Hide would leave the other forms disabled under Mono).
+		' Any instance's button closes the default one.
+		DefInstance.Close()
 	End Sub
 
 #End Region

@@ -84,7 +84,8 @@ Friend Class frmLogin
 			If ConOk Then
 				' Ocultar la forma y mostrar los comandos
 				Me.Hide()
-				QueryForm = New frmQuery
+				' The default instance, which the connect functions titled (and VCU already shows).
+				QueryForm = frmQuery.DefInstance
 				' The query form reuses this Sync object, so it drives the session opened here.
 				QueryForm.ConOk = ConOk
 				QueryForm.Sync = Sync

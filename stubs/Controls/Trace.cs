@@ -14,7 +14,7 @@ namespace ControlStubs
 	public class RenviniaXTrace : Control, IRenviniaXTrace
 	{
 		private readonly Form window = new Form { Text = "Trace", StartPosition = FormStartPosition.Manual, Location = new Point(0, 0), Size = new Size(560, 320), ShowInTaskbar = false };
-		private readonly ListBox lines = new ListBox { Dock = DockStyle.Fill, IntegralHeight = false, Font = new Font(FontFamily.GenericMonospace, 8.25f) };
+		private readonly ListBox lines = new ListBox { Dock = DockStyle.Fill, IntegralHeight = false, BackColor = SystemColors.Window, Font = new Font(FontFamily.GenericMonospace, 8.25f) };
 		private Session session;
 
 		public RenviniaXTrace()
