@@ -24,7 +24,7 @@ Friend Class frmLogin
 				' Wait for the selection screen before writing R10C2, so the field is set on that
 				' screen.
 				Sync.WaitFor("KLSVSEL1", 0)
-				.EditFields.Items("R10C2").Data = "s"
+				.EditFields.get_Items("R10C2").Data = "s"
 				.SendAid("ENTER")
 				Sync.WaitForUnlock(0)
 				.SendAid("ENTER")
@@ -84,7 +84,8 @@ Friend Class frmLogin
 			If ConOk Then
 				' Ocultar la forma y mostrar los comandos
 				Me.Hide()
-				QueryForm = New frmQuery
+				' The default instance, which the connect functions titled (and VCU already shows).
+				QueryForm = frmQuery.DefInstance
 				' The query form reuses this Sync object, so it drives the session opened here.
 				QueryForm.ConOk = ConOk
 				QueryForm.Sync = Sync
