@@ -32,15 +32,18 @@ namespace ControlStubs
 		}
 
 		/// <summary>
-		/// One "key=AID" a line; a key is a Keys name with modifiers before it, as in Shift+F1.
+		/// One "key=AID" a line; a key is a Keys name with modifiers before it, as in Shift+F1. A later
+		/// line for a key wins; a line whose key is no key name is left out.
 		/// </summary>
 		public string KeyMap
 		{
 			get => keyMap;
 			set
 			{
-				map = value.Split('\n').Where(l => l.Contains("=")).Select(l => l.Split('='))
-					.ToDictionary(p => p[0].Split('+').Aggregate(Keys.None, (k, name) => k | (Keys)Enum.Parse(typeof(Keys), name.Trim(), true)), p => p[1].Trim());
+				map = new Dictionary<Keys, string>();
+				foreach (string[] p in value.Split('\n').Where(l => l.Contains("=")).Select(l => l.Split('=')))
+					if (p[0].Split('+').All(name => Enum.TryParse(name.Trim(), true, out Keys _)))
+						map[p[0].Split('+').Aggregate(Keys.None, (k, name) => k | (Keys)Enum.Parse(typeof(Keys), name.Trim(), true))] = p[1].Trim();
 				keyMap = value;
 			}
 		}

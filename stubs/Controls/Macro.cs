@@ -51,23 +51,28 @@ namespace ControlStubs
 		}
 
 		/// <summary>
-		/// Saves what was recorded under the name; without a recording there is nothing to save.
+		/// Saves what was recorded under the name; without a recording there is nothing to save, and
+		/// without a name the recording ends unsaved.
 		/// </summary>
 		public void StopRecording(string Value)
 		{
 			if (recording == null)
 				return;
-			store.Save(session.SubKey, Value, string.Join("\n", recording));
+			if (!string.IsNullOrEmpty(Value))
+				store.Save(session.SubKey, Value, string.Join("\n", recording));
 			recording = null;
 			events.Raise(s => s.OnStopRecording());
 		}
 
 		/// <summary>
-		/// Sends each recorded AID again, with its fields' text and its cursor, on the screens the host shows now.
+		/// Sends each recorded AID again, with its fields' text and its cursor, on the screens the host shows now;
+		/// a field the screen lacks is skipped. A name with no macro plays nothing.
 		/// </summary>
 		public void StartPlaying(string Value)
 		{
-			string macro = store.Load(session.SubKey, Value) ?? throw new ArgumentException("No macro named " + Value);
+			string macro = store.Load(session.SubKey, Value);
+			if (macro == null)
+				return;
 			events.Raise(s => s.OnStartPlaying());
 			try
 			{
@@ -78,7 +83,14 @@ namespace ControlStubs
 					if (part[0] == "AID")
 						aid = part;
 					else if (part[0] == "FIELD")
-						session.HostFields.get_Items($"R{part[1]}C{part[2]}").Data = part.Length > 3 ? part[3] : "";
+						try
+						{
+							session.HostFields.get_Items($"R{part[1]}C{part[2]}").Data = part.Length > 3 ? part[3] : "";
+						}
+						catch (ArgumentException)
+						{
+							// No field there on this screen.
+						}
 					else if (part[0] == "END")
 					{
 						session.EditFields.CursorPos = (int.Parse(aid[2]) - 1) * session.Cols + int.Parse(aid[3]) - 1;

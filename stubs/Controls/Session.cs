@@ -167,7 +167,7 @@ namespace ControlStubs
 
 		/// <summary>
 		/// Types the text at the cursor. @E Enter, @C Clear, @1..@9 PF1-9, @a..@o PF10-24, @T tab,
-		/// @@ an @.
+		/// @@ an @; an unknown mnemonic is skipped.
 		/// </summary>
 		public void SendKeys(string DataString)
 		{
@@ -192,8 +192,6 @@ namespace ControlStubs
 					SendAid("PF" + (key - '0'));
 				else if (key >= 'a' && key <= 'o')
 					SendAid("PF" + (key - 'a' + 10));
-				else
-					throw new ArgumentException($"Unknown key mnemonic @{key}");
 			}
 		}
 
@@ -218,9 +216,8 @@ namespace ControlStubs
 		public void ShowEditor(int HandleParent = 0)
 		{
 			string[] values = Prompt.Ask("Connection", new[] { "Name", "Host", "Port" }, ConnectionName, Host, Port.ToString());
-			if (values == null)
+			if (values == null || values[0] == "" || !int.TryParse(values[2], out int port))
 				return;
-			int port = int.Parse(values[2]);
 			(Profiles as ControlStubs.Profiles)?.Save(SubKey, values[0], values[1] + "\n" + port);
 			ConnectionName = values[0];
 			Host = values[1];
