@@ -42,8 +42,8 @@ namespace ControlStubs
 			{
 				map = new Dictionary<Keys, string>();
 				foreach (string[] p in value.Split('\n').Where(l => l.Contains("=")).Select(l => l.Split('=')))
-					if (p[0].Split('+').All(name => Enum.TryParse(name.Trim(), true, out Keys _)))
-						map[p[0].Split('+').Aggregate(Keys.None, (k, name) => k | (Keys)Enum.Parse(typeof(Keys), name.Trim(), true))] = p[1].Trim();
+					if (p[0].Split('+').Aggregate((Keys?)Keys.None, (k, name) => k != null && Enum.TryParse(name.Trim(), true, out Keys part) ? k | part : null) is Keys key)
+						map[key] = p[1].Trim();
 				keyMap = value;
 			}
 		}
