@@ -51,9 +51,13 @@ namespace Demo3270Tests
 		{
 			string atConnect = null;
 			telnet.OnConnect += (s, e) => atConnect = status.Panels[0].Text;
+			// Typed in, with the caret after its last letter.
+			form.cboCodePage.Text = "France";
+			form.cboCodePage.SelectionStart = 6;
 
 			Connect("s10host");
 
+			Assert.Equal("France", telnet.ConversionTable);
 			Assert.Equal("CONNECTED", atConnect);
 			Assert.Equal("LU-LU", status.Panels[0].Text);
 			Assert.True(form.cmdDisconnect.Enabled);
@@ -78,10 +82,14 @@ namespace Demo3270Tests
 			Assert.IsType<TextBox>(Field(6, 53));
 			Assert.Equal('*', ((TextBox)Field(7, 53)).PasswordChar);
 
+			// The next screen disposes the controls of this one, but not the Telnet control.
+			var previous = form.FrameDisplay.Controls.Cast<Control>().ToList();
 			string whileLocked = null;
 			telnet.OnSystemLock += (s, e) => whileLocked = status.Panels[1].Text;
 			form._btnAidKey_24.PerformClick();
 
+			Assert.All(previous, c => Assert.True(c.IsDisposed));
+			Assert.False(telnet.IsDisposed);
 			Assert.Equal("X-WAIT", whileLocked);
 			Assert.Equal("", status.Panels[1].Text);
 			Assert.Equal("User must be entered.", Field(24, 2).Text);

@@ -7,7 +7,11 @@ Public Class JobTests
         Try
             Dim whenConnected As String = Nothing
             AddHandler form.Telnet.OnConnect, Sub() whenConnected = form.StbConnStatus.Panels(1).Text
+            ' Typed in, with the caret after its last letter.
+            form.cboCodePage.Text = "France"
+            form.cboCodePage.SelectionStart = 6
             Connect(form)
+            Assert.Equal("France", form.Telnet.ConversionTable)
             Assert.Equal("CONNECTED", whenConnected)
             Assert.Equal("LU-LU", form.StbConnStatus.Panels(1).Text)
             Assert.True(form.cmdSendKeys.Enabled And form.cmdChangePos.Enabled And form.cmdDisconnect.Enabled)
@@ -35,11 +39,15 @@ Public Class JobTests
             Next
             Assert.Contains("Sign On", Screen(form))
 
+            ' The next screen disposes the controls of this one, but not the Telnet control.
+            Dim previous = form.frameDisplay.Controls.Cast(Of Control).ToList()
             Dim whenLocked As String = Nothing
             AddHandler form.Telnet.OnSystemLock, Sub() whenLocked = form.StbConnStatus.Panels(2).Text
             form._btnAidKey_4.PerformClick()
             Assert.Equal("X-WAIT", whenLocked)
             Assert.Equal("", form.StbConnStatus.Panels(2).Text)
+            Assert.All(previous, Sub(c) Assert.True(c.IsDisposed))
+            Assert.False(form.Telnet.IsDisposed)
         Finally
             Close(form)
         End Try

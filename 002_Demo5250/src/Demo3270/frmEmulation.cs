@@ -875,7 +875,7 @@ public System.Windows.Forms.ToolTip ToolTip1;
 			// one connect can be pending.
 			cmdConnect.Enabled = false;
 			Telnet.Host = cboHost.Text;
-			Telnet.ConversionTable = cboCodePage.SelectedText;
+			Telnet.ConversionTable = cboCodePage.Text;
 			Telnet.Connect();
 		}
 		private void cmdDisconnect_Click( Object eventSender , EventArgs eventArgs )
@@ -888,6 +888,9 @@ public System.Windows.Forms.ToolTip ToolTip1;
 		}
 		public void FreePanel()
 		{
+			// The field controls are disposed; the Telnet control, which sits in the panel too, stays.
+			for( int i = FrameDisplay.Controls.Count - 1 ; i >= 0 ; i-- )
+				if( FrameDisplay.Controls[i] != Telnet ) FrameDisplay.Controls[i].Dispose();
 			FrameDisplay.Controls.Clear();
 		}
 		private void cmdAbout_Click( Object eventSender , EventArgs eventArgs )

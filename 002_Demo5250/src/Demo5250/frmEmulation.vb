@@ -162,9 +162,8 @@ Friend Class frmEmulation
         cmdConnect.Enabled = False
         With Telnet
             .Host = Me.cboHost.Text
-            ' SelectedText is the highlighted part of the combo's edit text, not the selected list
-            ' item.
-            .ConversionTable = Me.cboCodePage.SelectedText
+            ' Text is the chosen list item, or what was typed in the combo.
+            .ConversionTable = Me.cboCodePage.Text
             .Connect()
         End With
     End Sub
@@ -183,6 +182,10 @@ Friend Class frmEmulation
 
     Sub FreePanel()
         'Cleanup 5250 Display Panel
+        ' The field controls are disposed; the Telnet control, which sits in the panel too, stays.
+        For i As Integer = Me.frameDisplay.Controls.Count - 1 To 0 Step -1
+            If Me.frameDisplay.Controls(i) IsNot Telnet Then Me.frameDisplay.Controls(i).Dispose()
+        Next
         Me.frameDisplay.Controls.Clear()
     End Sub
 
@@ -207,10 +210,10 @@ Friend Class frmEmulation
         ' The prompt is prefilled with the current cursor position.
         pn = InputBox("Enter a new cursor position to change to:", "Cursor Position", CStr(Telnet.EditFields.CursorPos))
         If pn <> "" Then
-            ' IsNumeric also accepts decimals, which CShort rounds to even, so 12.5 becomes 12.
-            ' Values outside the Short range raise an OverflowException.
+            ' IsNumeric also accepts decimals, which CInt rounds to even, so 12.5 becomes 12.
+            ' Values outside the Integer range raise an OverflowException.
             If IsNumeric(pn) Then
-                Telnet.EditFields.CursorPos = CShort(pn)
+                Telnet.EditFields.CursorPos = CInt(pn)
             End If
         End If
     End Sub
@@ -284,7 +287,7 @@ Friend Class frmEmulation
             'UPGRADE_WARNING: Couldn't resolve default property of object .Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             .Panels(2).Text = ""
         End With
-        ' The control counters return to zero only after a failed connection.
+        ' The control counters return to zero here and with each new screen.
         txtIdx = 0
         lblIdx = 0
         pwdIdx = 0
@@ -321,17 +324,18 @@ Friend Class frmEmulation
         charWidth = 8
         charHeight = 16
         ' Controls.Clear removes every child of frameDisplay, including the Telnet control that
-        ' the designer placed there, and does not dispose them.
+        ' the designer placed there; FreePanel disposes all but the Telnet control.
         Call FreePanel()
+        ' The counters number the controls of this screen, so they start again with each screen.
+        txtIdx = 0
+        lblIdx = 0
+        pwdIdx = 0
         CurFld = Telnet.HostFields
 
         For i = 0 To CurFld.Count - 1
             NewFld = CurFld.get_Items(CShort(i))
             If NewFld.Editable Then
                 If NewFld.Visible Then
-                    ' These Short counters are reset only in Telnet_OnConnectionFail, so they keep
-                    ' growing across screens and sessions. Past 32767 the addition raises an
-                    ' OverflowException.
                     txtIdx = txtIdx + 1
                     NewCtrlIdx = txtIdx
                     NewCtrl = New System.Windows.Forms.TextBox
