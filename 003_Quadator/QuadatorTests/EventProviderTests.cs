@@ -70,6 +70,13 @@ namespace QuadatorTests
 			events.OnStartPlaying -= () => { };
 
 			Assert.Single(point.Sinks);
+
+			// Before the first add there is no helper list yet: a removal does nothing either.
+			new ITNBXEvents_EventProvider(point).remove_OnConnect(() => { });
+			new IRenvinia3287XEvents_EventProvider(point).remove_OnDisconnect(() => { });
+			new IRenvinia3812XEvents_EventProvider(point).OnDataAvailable -= () => { };
+			new IRenviniaXIndFileEvents_EventProvider(point).remove_OnAborting(() => { });
+			Assert.Single(point.Sinks);
 		}
 	}
 }

@@ -79,7 +79,7 @@ namespace Quadator {
             lock (this) {
                 // The count is read before the loop. Every path that removes an item breaks at
                 // once, so the old count never indexes past the shorter list.
-                int eventHandlerSize = this.m_aEventSinkHelpers.Count;
+                int eventHandlerSize = this.m_aEventSinkHelpers?.Count ?? 0;
                 for (int i = 0; (i < eventHandlerSize); i = (i + 1)) {
                     IRenvinia3287XEvents_SinkHelper sinkHelper = ((IRenvinia3287XEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                     // Only the first matching sink is removed. A handler added twice needs two
@@ -128,7 +128,7 @@ namespace Quadator {
         
         public void remove_OnConnectionFail(IRenvinia3287XEvents_OnConnectionFailEventHandler eventHandler) {
             lock (this) {
-                int eventHandlerSize = this.m_aEventSinkHelpers.Count;
+                int eventHandlerSize = this.m_aEventSinkHelpers?.Count ?? 0;
                 for (int i = 0; (i < eventHandlerSize); i = (i + 1)) {
                     IRenvinia3287XEvents_SinkHelper sinkHelper = ((IRenvinia3287XEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                     if (((sinkHelper.m_OnConnectionFailDelegate != null) 
@@ -166,7 +166,7 @@ namespace Quadator {
         
         public void remove_OnConnect(IRenvinia3287XEvents_OnConnectEventHandler eventHandler) {
             lock (this) {
-                int eventHandlerSize = this.m_aEventSinkHelpers.Count;
+                int eventHandlerSize = this.m_aEventSinkHelpers?.Count ?? 0;
                 for (int i = 0; (i < eventHandlerSize); i = (i + 1)) {
                     IRenvinia3287XEvents_SinkHelper sinkHelper = ((IRenvinia3287XEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                     if (((sinkHelper.m_OnConnectDelegate != null) 
@@ -204,7 +204,7 @@ namespace Quadator {
         
         public void remove_OnDataAvailable(IRenvinia3287XEvents_OnDataAvailableEventHandler eventHandler) {
             lock (this) {
-                int eventHandlerSize = this.m_aEventSinkHelpers.Count;
+                int eventHandlerSize = this.m_aEventSinkHelpers?.Count ?? 0;
                 for (int i = 0; (i < eventHandlerSize); i = (i + 1)) {
                     IRenvinia3287XEvents_SinkHelper sinkHelper = ((IRenvinia3287XEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                     if (((sinkHelper.m_OnDataAvailableDelegate != null) 
@@ -242,7 +242,7 @@ namespace Quadator {
         
         public void remove_OnEndDocument(IRenvinia3287XEvents_OnEndDocumentEventHandler eventHandler) {
             lock (this) {
-                int eventHandlerSize = this.m_aEventSinkHelpers.Count;
+                int eventHandlerSize = this.m_aEventSinkHelpers?.Count ?? 0;
                 for (int i = 0; (i < eventHandlerSize); i = (i + 1)) {
                     IRenvinia3287XEvents_SinkHelper sinkHelper = ((IRenvinia3287XEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                     if (((sinkHelper.m_OnEndDocumentDelegate != null) 
@@ -280,7 +280,7 @@ namespace Quadator {
         
         public void remove_OnStartDocument(IRenvinia3287XEvents_OnStartDocumentEventHandler eventHandler) {
             lock (this) {
-                int eventHandlerSize = this.m_aEventSinkHelpers.Count;
+                int eventHandlerSize = this.m_aEventSinkHelpers?.Count ?? 0;
                 for (int i = 0; (i < eventHandlerSize); i = (i + 1)) {
                     IRenvinia3287XEvents_SinkHelper sinkHelper = ((IRenvinia3287XEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                     if (((sinkHelper.m_OnStartDocumentDelegate != null) 

@@ -88,7 +88,7 @@ namespace Quadator
             {
                 // The count is taken before removal, so a value of 1 below means the list has just
                 // become empty.
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -157,7 +157,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -215,7 +215,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -273,7 +273,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -331,7 +331,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -389,7 +389,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -447,7 +447,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -505,7 +505,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -563,7 +563,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {
@@ -621,7 +621,7 @@ namespace Quadator
             Monitor.Enter(this);
             try
             {
-                int tmpHelperSize = m_aEventSinkHelpers.Count;
+                int tmpHelperSize = m_aEventSinkHelpers?.Count ?? 0;
                 
                 for (int i = 0; i < tmpHelperSize; i++)
                 {

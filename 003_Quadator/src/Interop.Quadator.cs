@@ -73,7 +73,7 @@ namespace Quadator {
 					// The count is read once, and the loop stops right after RemoveAt, so the
 					// shifted indexes that follow are never read. If no helper matches, nothing
 					// changes.
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -131,7 +131,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -176,7 +176,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -221,7 +221,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -266,7 +266,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -311,7 +311,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -413,7 +413,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -466,7 +466,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -511,7 +511,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {
@@ -556,7 +556,7 @@ namespace Quadator {
 			remove {
 				Monitor.Enter(this);
 				try {
-					int count = m_aEventSinkHelpers.Count;
+					int count = m_aEventSinkHelpers?.Count ?? 0;
 					int index = 0;
 					if (0 < count) {
 						do {

@@ -72,7 +72,7 @@ namespace Quadator
 				// num is read before RemoveAt, and the loop breaks right after a match, so the
 				// index shift never matters. Only the first matching helper is removed. The list
 				// holds helpers for every event of this interface, not just this one.
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -130,7 +130,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -182,7 +182,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -234,7 +234,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -328,7 +328,7 @@ namespace Quadator
 				// One list is shared by all five emulator events, so num counts helpers for any of
 				// them. Removing the last cursor handler keeps the connection while, say, a click
 				// handler remains.
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -382,7 +382,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -434,7 +434,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -486,7 +486,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -538,7 +538,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -623,7 +623,7 @@ namespace Quadator
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers.Count;
+				int num = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < num; i++)
 				{
 					IRenviniaXAidHookEvents_SinkHelper helper = (IRenviniaXAidHookEvents_SinkHelper)m_aEventSinkHelpers[i];
