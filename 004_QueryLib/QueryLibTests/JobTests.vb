@@ -65,6 +65,8 @@ Public Class JobTests
                      LogInTo(LoginForm.opClem)
                      Dim query = frmQuery.DefInstance
                      query.optTypeSearch(1).Checked = True
+                     ' Coming back to the front, as after a message box, keeps the checked search.
+                     Activate(query)
                      Assert.StartsWith(" Use the title search", query.lblExplanation.Text)
                      Assert.Empty(Search("garden"))
                      Assert.Contains("> FIELD 24 16 T garden", TraceLines())
@@ -120,6 +122,7 @@ Public Class JobTests
                      Assert.True(frmQuery.DefInstance.ListResult.Enabled)
 
                      Assert.Equal({"Cannot display details for this item"}, DoubleClick(3))
+                     Assert.Empty(DoubleClick(-1))
                  Finally
                      QuitSearch()
                  End Try

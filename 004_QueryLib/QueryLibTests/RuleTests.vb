@@ -61,7 +61,7 @@ Public Class RuleTests
         OnUi(Sub()
                  Dim query = frmQuery.DefInstance
                  ShowScreens(Screen(Field(1, 2, "FULL RECORD"), Field(4, 2, "AUTHOR:"), Field(4, 14, "Doe, Jane"),
-                                    Field(5, 2, "TITLE:"), Field(5, 14, "Rivers and"), Field(6, 14, "their towns"), Field(7, 14, "", "-", 66),
+                                    Field(5, 2, "TITLE:"), Field(5, 14, "Rivers and"), Field(6, 14, "their towns"), Field(7, 2, "  bridges"), Field(7, 14, "", "-", 66),
                                     Field(8, 1, Rule), Field(9, 3, "LOCATION:"), Field(9, 26, "CALL NUMBER:"), Field(9, 52, "STATUS:"),
                                     Field(10, 1, Copy("Main Library", "F277 .D6 2005", "Available")),
                                     Field(11, 1, Copy("Annex", "F277 .D6 2005 c.2", "Checked out")), Field(21, 2, "<F8>  FORward page")),
@@ -75,7 +75,7 @@ Public Class RuleTests
                      CallPrivate(query, "FillBookDetails", False)
 
                      Dim book = CType(FieldOf(query, "fBookDetails").GetValue(query), Collection).Cast(Of Object).ToList()
-                     Assert.Equal({"AUTHOR:|Doe, Jane", "TITLE:|Rivers and" & vbNewLine & vbTab & "their towns"},
+                     Assert.Equal({"AUTHOR:|Doe, Jane", "TITLE:|Rivers and" & vbNewLine & vbTab & "their towns" & vbNewLine & "bridges"},
                                   book.OfType(Of HeaderItem).Select(Function(h) h.Title & "|" & h.Value))
                      Assert.Equal({"Main Library|F277 .D6 2005|Available", "Annex|F277 .D6 2005 c.2|Checked out", "Archives|F277 .D6 2005 c.3|Library use only"},
                                   book.Skip(2).Cast(Of LocationItem).Select(Function(l) l.Location & "|" & l.CallNumber & "|" & l.Status))

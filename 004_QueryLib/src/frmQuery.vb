@@ -243,7 +243,7 @@ Friend Class frmQuery
 				' column 2 means: Bibliographic data wiht its field names in column 1 and its data in column 2
 				If frmLogin.DefInstance.Telnet.HostFields.get_Items(Index).Col = 2 Then
 					' If this is a Tag number (2 numbers) then this means: Add this Header Item to the collection
-					If StrComp(VB.Mid(FieldValue, Index, 1), " ") <> 0 Then
+					If StrComp(VB.Mid(FieldValue, 1, 1), " ") <> 0 Then
 						' There is a new Header Item
 						If Not Hi Is Nothing Then fBookDetails.Add((Hi))
 						Hi = New HeaderItem
@@ -383,7 +383,7 @@ Friend Class frmQuery
 		End If
 		
 		With frmLogin.DefInstance
-			' Any error jumps to ErrorHandler, which skips the remaining trace calls.
+			' Any error jumps to ErrorHandler, which skips the remaining trace calls and shows the error.
 			On Error GoTo ErrorHandler
 			If Me.ConOk Then
 				' Sends the search type letter ("A" or "T"), a space and the trimmed words.
@@ -395,6 +395,7 @@ Friend Class frmQuery
 		End With
 		
 ErrorHandler: 
+		If Err.Number <> 0 Then MsgBox(Err.Description)
 		On Error GoTo 0
 	End Sub
 	
@@ -434,9 +435,11 @@ ErrorHandler:
 	
 	Private Sub frmQuery_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 		LblTitle.Text = windowTitle
-		' Set default search 
-		strSearchType = "A"
-		lblExplanation.Text = BY_AUTHOR
+		' Set default search, unless the title search is checked: then its type stays
+		If Not optTypeSearch(1).Checked Then
+			strSearchType = "A"
+			lblExplanation.Text = BY_AUTHOR
+		End If
 		txtWords.Focus()
 	End Sub
 	
@@ -453,7 +456,7 @@ ErrorHandler:
 		Dim n As Short
 		' Find the first check item
 		n = 0
-		While n < ListResult.Items.Count And Not ListResult.GetSelected(n)
+		While n < ListResult.Items.Count AndAlso Not ListResult.GetSelected(n)
 			n = n + 1
 		End While
 		
