@@ -83,6 +83,27 @@ namespace Renvinia5250Tests
 			Assert.False(Button("tbConnect").Pushed);
 			Assert.All(SessionButtons, b => Assert.False(b.Enabled));
 			Assert.Equal("", emulator.ScreenText());
+
+			// While the connection is pending the button is disabled: a host of the test's own
+			// notes its state before it sends the first screen.
+			var slow = new TcpListener(IPAddress.Loopback, 0);
+			slow.Start();
+			bool? enabledWhilePending = null;
+			new System.Threading.Thread(() =>
+			{
+				using (TcpClient client = slow.AcceptTcpClient())
+				{
+					slow.Stop();
+					enabledWhilePending = Button("tbConnect").Enabled;
+					new StreamWriter(client.GetStream()) { AutoFlush = true }.Write("SCREEN 24 80 1 1\nEND\n");
+					new StreamReader(client.GetStream()).ReadToEnd();
+				}
+			}) { IsBackground = true }.Start();
+			telnet.Host = "127.0.0.1";
+			telnet.Port = ((IPEndPoint)slow.LocalEndpoint).Port;
+			Press("tbConnect");
+			Assert.False(enabledWhilePending);
+			Assert.True(Button("tbConnect").Enabled);
 		}
 
 		[Fact]

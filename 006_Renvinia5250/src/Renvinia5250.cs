@@ -446,14 +446,13 @@ namespace Renvinia5250
 		{
 			if (e.Button == tbConnect) 
 			{
-				// Connect toggles. The pushed state and the other buttons are updated later by the
-				// Telnet events, not here.
+				// Connect toggles. The button stays disabled until the Telnet events enable it
+				// again; they also update the pushed state and the other buttons.
+				e.Button.Enabled = false;
 				if(Telnet.IsConnected())
 					Telnet.Disconnect();
 				else
 					Telnet.Connect();
-
-				e.Button.Enabled = true;
 			}
 			else 
 				if (e.Button == tbCopy) 

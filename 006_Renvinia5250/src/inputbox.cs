@@ -80,9 +80,11 @@ namespace Renvinia5250
 		/// </summary>
 		public static string ShowInputBox()
 		{
-			InputBox ib = new InputBox();
-			ib.ShowDialog();
-			return ib.textBox1.Text;
+			using (InputBox ib = new InputBox())
+			{
+				ib.ShowDialog();
+				return ib.textBox1.Text;
+			}
 		}
 	}
 }
