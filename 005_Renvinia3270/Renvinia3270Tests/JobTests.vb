@@ -94,6 +94,10 @@ Public Class JobTests
         Assert.False(runWhilePlaying)
         Assert.True(Form.tbRunMacro.Enabled)
         Assert.Contains("Welcome, ERIN", Emulator.ScreenText())
+
+        Key(Keys.F3)
+        Form.pmMacros.MenuItems(0).PerformClick()
+        Assert.Contains("Welcome, ERIN", Emulator.ScreenText())
     End Sub
 
     <Fact>

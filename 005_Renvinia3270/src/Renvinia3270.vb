@@ -52,7 +52,7 @@ Public Class Renvinia3270
         Mcros = RenviniaXProfilesM.Items(Telnet.SubKey)
 
         For i = 0 To Mcros.Count - 1
-            pmMacros.MenuItems.Add(Mcros(i))
+            pmMacros.MenuItems.Add(Mcros(i), AddressOf miMacro_Click)
         Next
     End Sub
 
@@ -120,13 +120,14 @@ Public Class Renvinia3270
 
     Private Sub ToolBar_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar.ButtonClick
         If e.Button Is tbConnect Then
-            ' One button both connects and disconnects, depending on the current state.
+            ' One button both connects and disconnects, depending on the current state. It stays
+            ' disabled until the Telnet events enable it again.
+            e.Button.Enabled = False
             If Telnet.IsConnected() Then
                 Telnet.Disconnect()
             Else
                 Telnet.Connect()
             End If
-            e.Button.Enabled = True
         ElseIf e.Button Is tbCopy Then
             RenviniaXEmulator1.Copy()
         ElseIf e.Button Is tbPaste Then
@@ -241,6 +242,13 @@ Public Class Renvinia3270
             Me.Text = Title & " - " & Telnet.ConnectionName
             Telnet.Connect()
         End With
+    End Sub
+
+    ''' <summary>
+    ''' The clicked item's text names the stored macro to play.
+    ''' </summary>
+    Private Sub miMacro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        RenviniaXMacro1.StartPlaying(CType(sender, MenuItem).Text)
     End Sub
 
 
