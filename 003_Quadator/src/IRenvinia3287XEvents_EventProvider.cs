@@ -29,25 +29,7 @@ namespace Quadator {
         /// </summary>
         private void Init() {
             UCOMIConnectionPoint pConnectionPoint = null;
-            // These bytes form the ID of the event interface whose connection point is requested.
-            // It must match the component's source interface exactly.
-            Guid id = new Guid(new byte[] {
-                        49,
-                        132,
-                        197,
-                        239,
-                        32,
-                        93,
-                        100,
-                        74,
-                        180,
-                        199,
-                        195,
-                        21,
-                        157,
-                        142,
-                        11,
-                        132});
+            Guid id = typeof(IRenvinia3287XEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref id, out pConnectionPoint);
             this.m_ConnectionPoint = ((UCOMIConnectionPoint)(pConnectionPoint));
             this.m_aEventSinkHelpers = new ArrayList();

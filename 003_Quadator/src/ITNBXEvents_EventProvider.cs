@@ -27,14 +27,13 @@ namespace Quadator
         private UCOMIConnectionPoint m_ConnectionPoint;
         
         /// <summary>
-        /// Looks up the connection point for the event interface whose IID is built from the byte
-        /// array, and starts a fresh helper list. It runs on the first add and again on any add
-        /// after the last handler was removed.
+        /// Looks up the connection point for the ITNBXEvents interface, and starts a fresh helper
+        /// list. It runs on the first add and again on any add after the last handler was removed.
         /// </summary>
         private void Init()
         {
             UCOMIConnectionPoint tmp;
-            Guid tmp2 = new Guid(new byte[] { 105, 69, 43, 216, 223, 244, 114, 73, 180, 132, 21, 102, 149, 139, 193, 218 });
+            Guid tmp2 = typeof(ITNBXEvents).GUID;
             // The out parameter receives the connection point that all sinks are advised on and
             // unadvised from.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);

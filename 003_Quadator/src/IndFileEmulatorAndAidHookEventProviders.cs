@@ -27,7 +27,7 @@ namespace Quadator
 		private void Init()
 		{
 			UCOMIConnectionPoint pCP = null;
-			Guid iid = new Guid("cacea8d2-c251-4534-bb7a-2f1bf789f6d8");
+			Guid iid = typeof(IRenviniaXIndFileEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			m_ConnectionPoint = pCP;
 			// A fresh list replaces the one nulled by the last remove.
@@ -292,7 +292,7 @@ namespace Quadator
 		private void Init()
 		{
 			UCOMIConnectionPoint pCP = null;
-			Guid iid = new Guid("1a34557a-1459-41d3-8b06-5643992db22e");
+			Guid iid = typeof(IRenviniaXEmulatorEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			m_ConnectionPoint = pCP;
 			m_aEventSinkHelpers = new ArrayList();
@@ -590,7 +590,7 @@ namespace Quadator
 		private void Init()
 		{
 			UCOMIConnectionPoint pCP = null;
-			Guid iid = new Guid("39b4dcd3-5a69-4741-b15b-48cc1fe10a92");
+			Guid iid = typeof(IRenviniaXAidHookEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			m_ConnectionPoint = pCP;
 			m_aEventSinkHelpers = new ArrayList();

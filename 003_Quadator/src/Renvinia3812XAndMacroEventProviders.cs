@@ -14,27 +14,7 @@ namespace Quadator {
 		private UCOMIConnectionPoint m_ConnectionPoint;
 		private void Init() {
 			UCOMIConnectionPoint connectionPoint = null;
-			Guid eventsIid;
-			byte[] iidBytes = new byte[16];
-			iidBytes[0] = 24;
-			iidBytes[1] = 135;
-			iidBytes[2] = 66;
-			iidBytes[3] = 133;
-			iidBytes[4] = 134;
-			iidBytes[5] = 103;
-			iidBytes[6] = 135;
-			iidBytes[7] = 79;
-			iidBytes[8] = 148;
-			iidBytes[9] = 50;
-			iidBytes[10] = 249;
-			iidBytes[11] = 180;
-			iidBytes[12] = 185;
-			iidBytes[13] = 235;
-			iidBytes[14] = 128;
-			iidBytes[15] = 22;
-			// The Guid byte-array constructor needs exactly 16 bytes. The result names the event
-			// interface whose connection point is requested.
-			eventsIid = new Guid(iidBytes);
+			Guid eventsIid = typeof(IRenvinia3812XEvents).GUID;
 			// The container is the object passed to the constructor; the connection point it
 			// returns is used for every Advise and Unadvise.
 			m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out connectionPoint);
@@ -361,27 +341,7 @@ namespace Quadator {
 		private UCOMIConnectionPoint m_ConnectionPoint;
 		private void Init() {
 			UCOMIConnectionPoint connectionPoint = null;
-			Guid eventsIid;
-			byte[] iidBytes = new byte[16];
-			iidBytes[0] = 12;
-			iidBytes[1] = 105;
-			iidBytes[2] = 233;
-			iidBytes[3] = 66;
-			iidBytes[4] = 161;
-			iidBytes[5] = 184;
-			iidBytes[6] = 60;
-			iidBytes[7] = 70;
-			iidBytes[8] = 131;
-			iidBytes[9] = 232;
-			iidBytes[10] = 228;
-			iidBytes[11] = 130;
-			iidBytes[12] = 28;
-			iidBytes[13] = 248;
-			iidBytes[14] = 153;
-			iidBytes[15] = 207;
-			// Guid needs exactly 16 bytes here; it names the recorder event interface looked up
-			// below.
-			eventsIid = new Guid(iidBytes);
+			Guid eventsIid = typeof(IRenviniaXMacroEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out connectionPoint);
 			m_ConnectionPoint = (UCOMIConnectionPoint) connectionPoint;
 			// A new list per Init keeps every helper tied to the current connection point.
