@@ -28,10 +28,10 @@ namespace Quadator {
         /// first subscription, and again on the next one after the last subscription was removed.
         /// </summary>
         private void Init() {
-            UCOMIConnectionPoint pConnectionPoint = null;
+            UCOMIConnectionPoint pConnectionPoint;
             Guid id = typeof(IRenvinia3287XEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref id, out pConnectionPoint);
-            this.m_ConnectionPoint = ((UCOMIConnectionPoint)(pConnectionPoint));
+            this.m_ConnectionPoint = pConnectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         
@@ -45,7 +45,7 @@ namespace Quadator {
                 // Each subscription gets its own sink and its own Advise, so the component holds
                 // one connection per handler.
                 IRenvinia3287XEvents_SinkHelper sinkHelper = new IRenvinia3287XEvents_SinkHelper();
-                int cookie = 0;
+                int cookie;
                 this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 // The cookie identifies this sink's connection and is the only way to Unadvise it
                 // later.
@@ -100,7 +100,7 @@ namespace Quadator {
                     this.Init();
                 }
                 IRenvinia3287XEvents_SinkHelper sinkHelper = new IRenvinia3287XEvents_SinkHelper();
-                int cookie = 0;
+                int cookie;
                 this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_OnConnectionFailDelegate = eventHandler;
@@ -138,7 +138,7 @@ namespace Quadator {
                     this.Init();
                 }
                 IRenvinia3287XEvents_SinkHelper sinkHelper = new IRenvinia3287XEvents_SinkHelper();
-                int cookie = 0;
+                int cookie;
                 this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_OnConnectDelegate = eventHandler;
@@ -176,7 +176,7 @@ namespace Quadator {
                     this.Init();
                 }
                 IRenvinia3287XEvents_SinkHelper sinkHelper = new IRenvinia3287XEvents_SinkHelper();
-                int cookie = 0;
+                int cookie;
                 this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_OnDataAvailableDelegate = eventHandler;
@@ -214,7 +214,7 @@ namespace Quadator {
                     this.Init();
                 }
                 IRenvinia3287XEvents_SinkHelper sinkHelper = new IRenvinia3287XEvents_SinkHelper();
-                int cookie = 0;
+                int cookie;
                 this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_OnEndDocumentDelegate = eventHandler;
@@ -252,7 +252,7 @@ namespace Quadator {
                     this.Init();
                 }
                 IRenvinia3287XEvents_SinkHelper sinkHelper = new IRenvinia3287XEvents_SinkHelper();
-                int cookie = 0;
+                int cookie;
                 this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_OnStartDocumentDelegate = eventHandler;

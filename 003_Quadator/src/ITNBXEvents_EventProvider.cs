@@ -37,7 +37,7 @@ namespace Quadator
             // The out parameter receives the connection point that all sinks are advised on and
             // unadvised from.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            m_ConnectionPoint = (UCOMIConnectionPoint)tmp;
+            m_ConnectionPoint = tmp;
             m_aEventSinkHelpers = new ArrayList();
         }
         
@@ -57,7 +57,7 @@ namespace Quadator
                 // Each handler gets its own sink and its own Advise call. Adding the same handler
                 // twice gives two sinks, two cookies and two callbacks per event.
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				// If Advise throws, the helper is never added to the list. The finally block still
 				// releases the lock.
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
@@ -136,7 +136,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnMessageWaitingOnDelegate = value;
@@ -194,7 +194,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnSendAidDelegate = value;
@@ -252,7 +252,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnSystemUnLockDelegate = value;
@@ -310,7 +310,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnSystemLockDelegate = value;
@@ -368,7 +368,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnScreenChangeDelegate = value;
@@ -426,7 +426,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnSessionStateDelegate = value;
@@ -484,7 +484,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnDisconnectDelegate = value;
@@ -542,7 +542,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnConnectionFailDelegate = value;
@@ -600,7 +600,7 @@ namespace Quadator
                     Init();
                 }
                 ITNBXEvents_SinkHelper tmp = new ITNBXEvents_SinkHelper();
-				int dwCookie = 0;
+				int dwCookie;
 				m_ConnectionPoint.Advise(tmp, out dwCookie);
                 tmp.m_dwCookie = dwCookie;
                 tmp.m_OnConnectDelegate = value;

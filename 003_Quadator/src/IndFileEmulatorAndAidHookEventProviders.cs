@@ -26,7 +26,7 @@ namespace Quadator
 		/// </summary>
 		private void Init()
 		{
-			UCOMIConnectionPoint pCP = null;
+			UCOMIConnectionPoint pCP;
 			Guid iid = typeof(IRenviniaXIndFileEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			m_ConnectionPoint = pCP;
@@ -48,7 +48,7 @@ namespace Quadator
 				// Every add gets its own helper and its own Advise. Subscribing the same handler
 				// twice therefore creates two connections and needs two removes.
 				IRenviniaXIndFileEvents_SinkHelper helper = new IRenviniaXIndFileEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				// Advise hands back the cookie that Unadvise later needs, and it is kept on the
 				// helper. If Advise throws, nothing is added to the list.
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
@@ -113,7 +113,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXIndFileEvents_SinkHelper helper = new IRenviniaXIndFileEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnCompleteDelegate = Param0;
@@ -165,7 +165,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXIndFileEvents_SinkHelper helper = new IRenviniaXIndFileEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnRunningDelegate = Param0;
@@ -217,7 +217,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXIndFileEvents_SinkHelper helper = new IRenviniaXIndFileEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnUpdateLengthDelegate = Param0;
@@ -291,7 +291,7 @@ namespace Quadator
 
 		private void Init()
 		{
-			UCOMIConnectionPoint pCP = null;
+			UCOMIConnectionPoint pCP;
 			Guid iid = typeof(IRenviniaXEmulatorEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			m_ConnectionPoint = pCP;
@@ -308,7 +308,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXEmulatorEvents_SinkHelper helper = new IRenviniaXEmulatorEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnCursorPosDelegate = Param0;
@@ -365,7 +365,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXEmulatorEvents_SinkHelper helper = new IRenviniaXEmulatorEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnInsertModeChangeDelegate = Param0;
@@ -417,7 +417,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXEmulatorEvents_SinkHelper helper = new IRenviniaXEmulatorEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnInputInhibitChangeDelegate = Param0;
@@ -469,7 +469,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXEmulatorEvents_SinkHelper helper = new IRenviniaXEmulatorEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnDblClickDelegate = Param0;
@@ -521,7 +521,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXEmulatorEvents_SinkHelper helper = new IRenviniaXEmulatorEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnClickDelegate = Param0;
@@ -589,7 +589,7 @@ namespace Quadator
 
 		private void Init()
 		{
-			UCOMIConnectionPoint pCP = null;
+			UCOMIConnectionPoint pCP;
 			Guid iid = typeof(IRenviniaXAidHookEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			m_ConnectionPoint = pCP;
@@ -606,7 +606,7 @@ namespace Quadator
 					Init();
 				}
 				IRenviniaXAidHookEvents_SinkHelper helper = new IRenviniaXAidHookEvents_SinkHelper();
-				int pdwCookie = 0;
+				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
 				helper.m_OnAidKeyDelegate = Param0;

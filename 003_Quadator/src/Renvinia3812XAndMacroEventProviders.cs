@@ -13,12 +13,12 @@ namespace Quadator {
 		private ArrayList m_aEventSinkHelpers;
 		private UCOMIConnectionPoint m_ConnectionPoint;
 		private void Init() {
-			UCOMIConnectionPoint connectionPoint = null;
+			UCOMIConnectionPoint connectionPoint;
 			Guid eventsIid = typeof(IRenvinia3812XEvents).GUID;
 			// The container is the object passed to the constructor; the connection point it
 			// returns is used for every Advise and Unadvise.
 			m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out connectionPoint);
-			m_ConnectionPoint = (UCOMIConnectionPoint) connectionPoint;
+			m_ConnectionPoint = connectionPoint;
 			// The list is always created new here, so it never holds helpers left over from an
 			// earlier connection.
 			m_aEventSinkHelpers = new ArrayList();
@@ -34,7 +34,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenvinia3812XEvents_SinkHelper sinkHelper = new IRenvinia3812XEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					// The sink is advised before it is stored, so a failing Advise leaves the list
 					// unchanged and the finally block still releases the lock.
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
@@ -98,7 +98,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenvinia3812XEvents_SinkHelper sinkHelper = new IRenvinia3812XEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnEndDocumentDelegate = value;
@@ -143,7 +143,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenvinia3812XEvents_SinkHelper sinkHelper = new IRenvinia3812XEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnStartDocumentDelegate = value;
@@ -188,7 +188,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenvinia3812XEvents_SinkHelper sinkHelper = new IRenvinia3812XEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnConnectionFailDelegate = value;
@@ -233,7 +233,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenvinia3812XEvents_SinkHelper sinkHelper = new IRenvinia3812XEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnDisconnectDelegate = value;
@@ -278,7 +278,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenvinia3812XEvents_SinkHelper sinkHelper = new IRenvinia3812XEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnConnectDelegate = value;
@@ -340,10 +340,10 @@ namespace Quadator {
 		private ArrayList m_aEventSinkHelpers;
 		private UCOMIConnectionPoint m_ConnectionPoint;
 		private void Init() {
-			UCOMIConnectionPoint connectionPoint = null;
+			UCOMIConnectionPoint connectionPoint;
 			Guid eventsIid = typeof(IRenviniaXMacroEvents).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out connectionPoint);
-			m_ConnectionPoint = (UCOMIConnectionPoint) connectionPoint;
+			m_ConnectionPoint = connectionPoint;
 			// A new list per Init keeps every helper tied to the current connection point.
 			m_aEventSinkHelpers = new ArrayList();
 		}
@@ -358,7 +358,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenviniaXMacroEvents_SinkHelper sinkHelper = new IRenviniaXMacroEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					// Advise runs before the helper is stored, so if it throws, the list is
 					// unchanged.
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
@@ -413,7 +413,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenviniaXMacroEvents_SinkHelper sinkHelper = new IRenviniaXMacroEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnStartPlayingDelegate = value;
@@ -458,7 +458,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenviniaXMacroEvents_SinkHelper sinkHelper = new IRenviniaXMacroEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnStopRecordingDelegate = value;
@@ -503,7 +503,7 @@ namespace Quadator {
 					if (m_ConnectionPoint == null)
 						Init();
 					IRenviniaXMacroEvents_SinkHelper sinkHelper = new IRenviniaXMacroEvents_SinkHelper();
-					int cookie = 0;
+					int cookie;
 					m_ConnectionPoint.Advise(sinkHelper, out cookie);
 					sinkHelper.m_dwCookie = cookie;
 					sinkHelper.m_OnStartRecordingDelegate = value;
