@@ -20,27 +20,27 @@ namespace Quadator {
     public IRenviniaXIndFileEvents_OnUpdateLengthEventHandler m_OnUpdateLengthDelegate;
 
     public void OnAborting() {
-      // The cast to object makes this a plain reference null test. A callback that arrives before
-      // a handler is attached, or after it is cleared, does nothing.
-      if((object)m_OnAbortingDelegate != null) {
+      // A callback that arrives before a handler is attached, or after it is cleared, does
+      // nothing.
+      if(m_OnAbortingDelegate != null) {
         m_OnAbortingDelegate();
       }
     }
 
     public void OnComplete() {
-      if((object)m_OnCompleteDelegate != null) {
+      if(m_OnCompleteDelegate != null) {
         m_OnCompleteDelegate();
       }
     }
 
     public void OnRunning() {
-      if((object)m_OnRunningDelegate != null) {
+      if(m_OnRunningDelegate != null) {
         m_OnRunningDelegate();
       }
     }
 
     public void OnUpdateLength() {
-      if((object)m_OnUpdateLengthDelegate != null) {
+      if(m_OnUpdateLengthDelegate != null) {
         m_OnUpdateLengthDelegate();
       }
     }
@@ -74,31 +74,31 @@ namespace Quadator {
     public IRenviniaXEmulatorEvents_OnClickEventHandler m_OnClickDelegate;
 
     public void OnCursorPos() {
-      if((object)m_OnCursorPosDelegate != null) {
+      if(m_OnCursorPosDelegate != null) {
         m_OnCursorPosDelegate();
       }
     }
 
     public void OnInsertModeChange() {
-      if((object)m_OnInsertModeChangeDelegate != null) {
+      if(m_OnInsertModeChangeDelegate != null) {
         m_OnInsertModeChangeDelegate();
       }
     }
 
     public void OnInputInhibitChange() {
-      if((object)m_OnInputInhibitChangeDelegate != null) {
+      if(m_OnInputInhibitChangeDelegate != null) {
         m_OnInputInhibitChangeDelegate();
       }
     }
 
     public void OnDblClick() {
-      if((object)m_OnDblClickDelegate != null) {
+      if(m_OnDblClickDelegate != null) {
         m_OnDblClickDelegate();
       }
     }
 
     public void OnClick() {
-      if((object)m_OnClickDelegate != null) {
+      if(m_OnClickDelegate != null) {
         m_OnClickDelegate();
       }
     }
@@ -130,7 +130,7 @@ namespace Quadator {
     /// treated as not handled by this sink.
     /// </summary>
     public bool OnAidKey(string @a) {
-      if((object)m_OnAidKeyDelegate != null) {
+      if(m_OnAidKeyDelegate != null) {
         return m_OnAidKeyDelegate(@a);
       }
 
@@ -161,37 +161,37 @@ namespace Quadator {
     public IRenvinia3812XEvents_OnConnectEventHandler m_OnConnectDelegate;
 
     public void OnDataAvailable() {
-      if((object)m_OnDataAvailableDelegate != null) {
+      if(m_OnDataAvailableDelegate != null) {
         m_OnDataAvailableDelegate();
       }
     }
 
     public void OnEndDocument() {
-      if((object)m_OnEndDocumentDelegate != null) {
+      if(m_OnEndDocumentDelegate != null) {
         m_OnEndDocumentDelegate();
       }
     }
 
     public void OnStartDocument() {
-      if((object)m_OnStartDocumentDelegate != null) {
+      if(m_OnStartDocumentDelegate != null) {
         m_OnStartDocumentDelegate();
       }
     }
 
     public void OnConnectionFail() {
-      if((object)m_OnConnectionFailDelegate != null) {
+      if(m_OnConnectionFailDelegate != null) {
         m_OnConnectionFailDelegate();
       }
     }
 
     public void OnDisconnect() {
-      if((object)m_OnDisconnectDelegate != null) {
+      if(m_OnDisconnectDelegate != null) {
         m_OnDisconnectDelegate();
       }
     }
 
     public void OnConnect() {
-      if((object)m_OnConnectDelegate != null) {
+      if(m_OnConnectDelegate != null) {
         m_OnConnectDelegate();
       }
     }
