@@ -32,12 +32,12 @@ namespace Quadator
         /// </summary>
         private void Init()
         {
-            UCOMIConnectionPoint tmp;
-            Guid tmp2 = typeof(ITNBXEvents).GUID;
+            UCOMIConnectionPoint connectionPoint;
+            Guid iid = typeof(ITNBXEvents).GUID;
             // The out parameter receives the connection point that all sinks are advised on and
             // unadvised from.
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            m_ConnectionPoint = tmp;
+            m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
             m_aEventSinkHelpers = new ArrayList();
         }
         

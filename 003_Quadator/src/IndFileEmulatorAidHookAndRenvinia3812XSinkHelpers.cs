@@ -129,9 +129,9 @@ namespace Quadator {
     /// Returns what the delegate returns. With no delegate attached it returns false, so the key is
     /// treated as not handled by this sink.
     /// </summary>
-    public bool OnAidKey(string @a) {
+    public bool OnAidKey(string Value) {
       if(m_OnAidKeyDelegate != null) {
-        return m_OnAidKeyDelegate(@a);
+        return m_OnAidKeyDelegate(Value);
       }
 
       return default(bool);

@@ -34,7 +34,7 @@ namespace Quadator
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_OnAborting(IRenviniaXIndFileEvents_OnAbortingEventHandler Param0)
+		public void add_OnAborting(IRenviniaXIndFileEvents_OnAbortingEventHandler value)
 		{
 			// Locking this serializes adds and removes, so the list, the connection point and
 			// whether they are null always change together.
@@ -55,7 +55,7 @@ namespace Quadator
 				helper.m_dwCookie = pdwCookie;
 				// Only this one delegate field is set on the helper, so remove can tell the events
 				// apart by which field is non-null.
-				helper.m_OnAbortingDelegate = Param0;
+				helper.m_OnAbortingDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -64,27 +64,27 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnAborting(IRenviniaXIndFileEvents_OnAbortingEventHandler Param0)
+		public void remove_OnAborting(IRenviniaXIndFileEvents_OnAbortingEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				// num is read before RemoveAt, and the loop breaks right after a match, so the
+				// count is read before RemoveAt, and the loop breaks right after a match, so the
 				// index shift never matters. Only the first matching helper is removed. The list
 				// holds helpers for every event of this interface, not just this one.
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
 					// Delegate.Equals compares target and method, so an equal handler built
 					// elsewhere still matches.
-					if ((helper.m_OnAbortingDelegate != null) && helper.m_OnAbortingDelegate.Equals(Param0))
+					if ((helper.m_OnAbortingDelegate != null) && helper.m_OnAbortingDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						// num counts helpers before the removal, so num > 1 means others are still
+						// count is taken before the removal, so count > 1 means others are still
 						// subscribed and the connection point must stay.
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -103,7 +103,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnComplete(IRenviniaXIndFileEvents_OnCompleteEventHandler Param0)
+		public void add_OnComplete(IRenviniaXIndFileEvents_OnCompleteEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -116,7 +116,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnCompleteDelegate = Param0;
+				helper.m_OnCompleteDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -125,20 +125,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnComplete(IRenviniaXIndFileEvents_OnCompleteEventHandler Param0)
+		public void remove_OnComplete(IRenviniaXIndFileEvents_OnCompleteEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnCompleteDelegate != null) && helper.m_OnCompleteDelegate.Equals(Param0))
+					if ((helper.m_OnCompleteDelegate != null) && helper.m_OnCompleteDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -155,7 +155,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnRunning(IRenviniaXIndFileEvents_OnRunningEventHandler Param0)
+		public void add_OnRunning(IRenviniaXIndFileEvents_OnRunningEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -168,7 +168,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnRunningDelegate = Param0;
+				helper.m_OnRunningDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -177,20 +177,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnRunning(IRenviniaXIndFileEvents_OnRunningEventHandler Param0)
+		public void remove_OnRunning(IRenviniaXIndFileEvents_OnRunningEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnRunningDelegate != null) && helper.m_OnRunningDelegate.Equals(Param0))
+					if ((helper.m_OnRunningDelegate != null) && helper.m_OnRunningDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -207,7 +207,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnUpdateLength(IRenviniaXIndFileEvents_OnUpdateLengthEventHandler Param0)
+		public void add_OnUpdateLength(IRenviniaXIndFileEvents_OnUpdateLengthEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -220,7 +220,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnUpdateLengthDelegate = Param0;
+				helper.m_OnUpdateLengthDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -229,20 +229,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnUpdateLength(IRenviniaXIndFileEvents_OnUpdateLengthEventHandler Param0)
+		public void remove_OnUpdateLength(IRenviniaXIndFileEvents_OnUpdateLengthEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXIndFileEvents_SinkHelper helper = (IRenviniaXIndFileEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnUpdateLengthDelegate != null) && helper.m_OnUpdateLengthDelegate.Equals(Param0))
+					if ((helper.m_OnUpdateLengthDelegate != null) && helper.m_OnUpdateLengthDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -298,7 +298,7 @@ namespace Quadator
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_OnCursorPos(IRenviniaXEmulatorEvents_OnCursorPosEventHandler Param0)
+		public void add_OnCursorPos(IRenviniaXEmulatorEvents_OnCursorPosEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -311,7 +311,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnCursorPosDelegate = Param0;
+				helper.m_OnCursorPosDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -320,23 +320,23 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnCursorPos(IRenviniaXEmulatorEvents_OnCursorPosEventHandler Param0)
+		public void remove_OnCursorPos(IRenviniaXEmulatorEvents_OnCursorPosEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				// One list is shared by all five emulator events, so num counts helpers for any of
+				// One list is shared by all five emulator events, so count includes helpers for any of
 				// them. Removing the last cursor handler keeps the connection while, say, a click
 				// handler remains.
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnCursorPosDelegate != null) && helper.m_OnCursorPosDelegate.Equals(Param0))
+					if ((helper.m_OnCursorPosDelegate != null) && helper.m_OnCursorPosDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -355,7 +355,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnInsertModeChange(IRenviniaXEmulatorEvents_OnInsertModeChangeEventHandler Param0)
+		public void add_OnInsertModeChange(IRenviniaXEmulatorEvents_OnInsertModeChangeEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -368,7 +368,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnInsertModeChangeDelegate = Param0;
+				helper.m_OnInsertModeChangeDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -377,20 +377,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnInsertModeChange(IRenviniaXEmulatorEvents_OnInsertModeChangeEventHandler Param0)
+		public void remove_OnInsertModeChange(IRenviniaXEmulatorEvents_OnInsertModeChangeEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnInsertModeChangeDelegate != null) && helper.m_OnInsertModeChangeDelegate.Equals(Param0))
+					if ((helper.m_OnInsertModeChangeDelegate != null) && helper.m_OnInsertModeChangeDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -407,7 +407,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnInputInhibitChange(IRenviniaXEmulatorEvents_OnInputInhibitChangeEventHandler Param0)
+		public void add_OnInputInhibitChange(IRenviniaXEmulatorEvents_OnInputInhibitChangeEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -420,7 +420,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnInputInhibitChangeDelegate = Param0;
+				helper.m_OnInputInhibitChangeDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -429,20 +429,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnInputInhibitChange(IRenviniaXEmulatorEvents_OnInputInhibitChangeEventHandler Param0)
+		public void remove_OnInputInhibitChange(IRenviniaXEmulatorEvents_OnInputInhibitChangeEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnInputInhibitChangeDelegate != null) && helper.m_OnInputInhibitChangeDelegate.Equals(Param0))
+					if ((helper.m_OnInputInhibitChangeDelegate != null) && helper.m_OnInputInhibitChangeDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -459,7 +459,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnDblClick(IRenviniaXEmulatorEvents_OnDblClickEventHandler Param0)
+		public void add_OnDblClick(IRenviniaXEmulatorEvents_OnDblClickEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -472,7 +472,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnDblClickDelegate = Param0;
+				helper.m_OnDblClickDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -481,20 +481,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnDblClick(IRenviniaXEmulatorEvents_OnDblClickEventHandler Param0)
+		public void remove_OnDblClick(IRenviniaXEmulatorEvents_OnDblClickEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnDblClickDelegate != null) && helper.m_OnDblClickDelegate.Equals(Param0))
+					if ((helper.m_OnDblClickDelegate != null) && helper.m_OnDblClickDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -511,7 +511,7 @@ namespace Quadator
 			}
 		}
 
-		public void add_OnClick(IRenviniaXEmulatorEvents_OnClickEventHandler Param0)
+		public void add_OnClick(IRenviniaXEmulatorEvents_OnClickEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -524,7 +524,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnClickDelegate = Param0;
+				helper.m_OnClickDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -533,20 +533,20 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnClick(IRenviniaXEmulatorEvents_OnClickEventHandler Param0)
+		public void remove_OnClick(IRenviniaXEmulatorEvents_OnClickEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXEmulatorEvents_SinkHelper helper = (IRenviniaXEmulatorEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnClickDelegate != null) && helper.m_OnClickDelegate.Equals(Param0))
+					if ((helper.m_OnClickDelegate != null) && helper.m_OnClickDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
@@ -596,7 +596,7 @@ namespace Quadator
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_OnAidKey(IRenviniaXAidHookEvents_OnAidKeyEventHandler Param0)
+		public void add_OnAidKey(IRenviniaXAidHookEvents_OnAidKeyEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
@@ -609,7 +609,7 @@ namespace Quadator
 				int pdwCookie;
 				m_ConnectionPoint.Advise(helper, out pdwCookie);
 				helper.m_dwCookie = pdwCookie;
-				helper.m_OnAidKeyDelegate = Param0;
+				helper.m_OnAidKeyDelegate = value;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -618,22 +618,22 @@ namespace Quadator
 			}
 		}
 
-		public void remove_OnAidKey(IRenviniaXAidHookEvents_OnAidKeyEventHandler Param0)
+		public void remove_OnAidKey(IRenviniaXAidHookEvents_OnAidKeyEventHandler value)
 		{
 			Monitor.Enter(this);
 			try
 			{
-				int num = m_aEventSinkHelpers?.Count ?? 0;
-				for (int i = 0; i < num; i++)
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
 				{
 					IRenviniaXAidHookEvents_SinkHelper helper = (IRenviniaXAidHookEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if ((helper.m_OnAidKeyDelegate != null) && helper.m_OnAidKeyDelegate.Equals(Param0))
+					if ((helper.m_OnAidKeyDelegate != null) && helper.m_OnAidKeyDelegate.Equals(value))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
 						// The only case that keeps the connection is a second subscription of the
 						// same or another attention-key handler.
-						if (num > 1)
+						if (count > 1)
 						{
 							break;
 						}
