@@ -58,7 +58,7 @@ namespace Quadator
 		/// <summary>
 		/// Called by Dispose: unadvises every sink still held and releases the connection point.
 		/// </summary>
-		void Finalize()
+		void ReleaseConnectionPoint()
 		{
 			lock (this)
 			{
@@ -84,7 +84,7 @@ namespace Quadator
 		/// <summary>
 		/// Called by Dispose: unadvises every sink still held and releases the connection point.
 		/// </summary>
-		void Finalize()
+		void ReleaseConnectionPoint()
 		{
 			lock (this)
 			{
@@ -110,7 +110,7 @@ namespace Quadator
 		/// <summary>
 		/// Called by Dispose: unadvises every sink still held and releases the connection point.
 		/// </summary>
-		void Finalize()
+		void ReleaseConnectionPoint()
 		{
 			lock (this)
 			{

@@ -657,9 +657,7 @@ namespace Quadator
         
         public void Dispose()
         {
-            // Finalize is invoked directly here. SuppressFinalize then keeps the runtime from
-            // calling it a second time for this instance.
-            Finalize();
+            ReleaseConnectionPoint();
             GC.SuppressFinalize(this);
         }
     }

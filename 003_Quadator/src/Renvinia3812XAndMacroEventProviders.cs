@@ -322,11 +322,7 @@ namespace Quadator {
 			// connection point is opened until the first handler is added.
 			m_ConnectionPointContainer = (UCOMIConnectionPointContainer) connectionPointContainer;
 		}
-		/// <summary>
-		/// SuppressFinalize after Finalize keeps the garbage collector from running Finalize a
-		/// second time.
-		/// </summary>
-		public void Dispose() { Finalize(); System.GC.SuppressFinalize(this); }
+		public void Dispose() { ReleaseConnectionPoint(); System.GC.SuppressFinalize(this); }
 	}
 }
 
@@ -547,9 +543,6 @@ namespace Quadator {
 			// hooked.
 			m_ConnectionPointContainer = (UCOMIConnectionPointContainer) connectionPointContainer;
 		}
-		/// <summary>
-		/// SuppressFinalize after Finalize stops the garbage collector from calling Finalize again.
-		/// </summary>
-		public void Dispose() { Finalize(); System.GC.SuppressFinalize(this); }
+		public void Dispose() { ReleaseConnectionPoint(); System.GC.SuppressFinalize(this); }
 	}
 }
