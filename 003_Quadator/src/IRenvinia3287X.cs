@@ -10,7 +10,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("56FD6008-6CE7-4E86-B400-9046E232A1A4")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenvinia3287X
 {
 	[DispId(18)]
@@ -18,7 +18,7 @@ public interface IRenvinia3287X
 	void ShowPrinterEditor();
 
 	[DispId(-552)]
-	[TypeLibFunc(64)]
+	[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
 	void AboutBox();
 

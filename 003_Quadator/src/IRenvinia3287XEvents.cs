@@ -9,7 +9,7 @@ namespace Quadator;
 /// is 1.
 /// </summary>
 [ComImport]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [Guid("EFC58431-5D20-4A64-B4C7-C3159D8E0B84")]
 [InterfaceType(2)]
 public interface IRenvinia3287XEvents

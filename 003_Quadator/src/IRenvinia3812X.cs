@@ -10,7 +10,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("3D6AC502-43D6-44D3-A299-A1CAADF8D708")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenvinia3812X
 {
 	[DispId(1)]

@@ -8,7 +8,7 @@ namespace Quadator;
 /// Printer events; the connection events come first here, at ids 1 to 3, the reverse of the 3287
 /// order.
 /// </summary>
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [InterfaceType(2)]
 [ComImport]
 [Guid("85428718-6786-4F87-9432-F9B4B9EB8016")]

@@ -10,7 +10,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("395ECB00-E962-42C2-9B65-AC2C3CBB6E74")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenviniaXAidHook
 {
 	[DispId(32)]

@@ -8,7 +8,7 @@ namespace Quadator;
 /// Hook events; dispatch-only, so OnAidKey binds by DispId 14.
 /// </summary>
 [Guid("39B4DCD3-5A69-4741-B15B-48CC1FE10A92")]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [ComImport]
 [InterfaceType(2)]
 public interface IRenviniaXAidHookEvents

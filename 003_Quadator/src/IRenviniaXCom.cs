@@ -8,7 +8,7 @@ namespace Quadator;
 /// Base session interface that ITNB5250X extends; its slot order and DispIds fix those of the new
 /// members there.
 /// </summary>
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 [Guid("D20A1667-6726-46FF-8757-6653113EAC2F")]
 [ComImport]
 public interface IRenviniaXCom

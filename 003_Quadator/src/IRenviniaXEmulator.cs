@@ -9,7 +9,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("1A345570-1459-41D3-8B06-5643992DB22E")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenviniaXEmulator
 {
 	[DispId(1)]

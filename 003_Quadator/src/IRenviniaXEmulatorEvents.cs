@@ -8,7 +8,7 @@ namespace Quadator;
 /// Emulator screen events; dispatch-only, bound by DispId.
 /// </summary>
 [ComImport]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [Guid("1A34557A-1459-41D3-8B06-5643992DB22E")]
 [InterfaceType(2)]
 public interface IRenviniaXEmulatorEvents

@@ -9,7 +9,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("CACEA8D0-C251-4534-BB7A-2F1BF789F6D8")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenviniaXIndFile
 {
 	[DispId(1)]

@@ -8,7 +8,7 @@ namespace Quadator;
 /// File-transfer events; dispatch-only, bound by DispId.
 /// </summary>
 [ComImport]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [Guid("CACEA8D2-C251-4534-BB7A-2F1BF789F6D8")]
 [InterfaceType(2)]
 public interface IRenviniaXIndFileEvents

@@ -9,7 +9,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("05881960-3DF0-4D57-8244-D16125E7A41A")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenviniaXMacro
 {
 	[DispId(26)]

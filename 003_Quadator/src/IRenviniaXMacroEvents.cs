@@ -8,7 +8,7 @@ namespace Quadator;
 /// Macro recorder events; dispatch-only, bound by DispId.
 /// </summary>
 [ComImport]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [Guid("42E9690C-B8A1-463C-83E8-E4821CF899CF")]
 [InterfaceType(2)]
 public interface IRenviniaXMacroEvents

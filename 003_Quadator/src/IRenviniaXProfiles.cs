@@ -9,7 +9,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("578FF130-26A5-11D4-B7D1-000021482A7C")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenviniaXProfiles
 {
 	[DispId(1)]

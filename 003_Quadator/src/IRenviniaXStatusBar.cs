@@ -9,7 +9,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("DC68E120-8DD1-464C-B763-38BE09ED9422")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface IRenviniaXStatusBar
 {
 	[DispId(4)]

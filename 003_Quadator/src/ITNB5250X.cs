@@ -10,7 +10,7 @@ namespace Quadator;
 /// </summary>
 [ComImport]
 [Guid("632F854F-6956-486A-9A35-0369889DC1DA")]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 public interface ITNB5250X : IRenviniaXCom
 {
 	/// <summary>
@@ -46,12 +46,12 @@ public interface ITNB5250X : IRenviniaXCom
 
 	[DispId(111)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
-	[TypeLibFunc(64)]
+	[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 	bool ClassNameIs([In] [MarshalAs(UnmanagedType.BStr)] string Name);
 
 	[DispId(-552)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
-	[TypeLibFunc(64)]
+	[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 	void AboutBox();
 
 	/// <summary>
@@ -63,17 +63,17 @@ public interface ITNB5250X : IRenviniaXCom
 
 	[DispId(121)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
-	[TypeLibFunc(64)]
+	[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 	void CloseEditor([In] bool ApplyChanges);
 
 	[DispId(123)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
-	[TypeLibFunc(64)]
+	[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 	void OnStartPage([In] [Out] [MarshalAs(UnmanagedType.IUnknown)] ref object myScriptingContext);
 
 	[DispId(124)]
 	[MethodImpl(MethodImplOptions.InternalCall)]
-	[TypeLibFunc(64)]
+	[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 	void OnEndPage();
 
 	[return: MarshalAs(UnmanagedType.Struct)]

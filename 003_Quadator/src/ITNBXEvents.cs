@@ -9,7 +9,7 @@ namespace Quadator;
 /// DispIds bind handlers to events.
 /// </summary>
 [ComImport]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [Guid("D82B4569-F4DF-4972-B484-1566958BC1DA")]
 [InterfaceType(2)]
 public interface ITNBXEvents

@@ -9,7 +9,7 @@ namespace Quadator;
 /// first character on the screen. Setting Data marks the field modified.
 /// </summary>
 [ComImport]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 [Guid("6A0C1B52-3E44-4F0B-9C1D-2B7E5D8A4F31")]
 public interface ITNBXField
 {

@@ -8,7 +8,7 @@ namespace Quadator;
 /// Exposes only Lock; its DispId of 4 must match the component.
 /// </summary>
 [ComImport]
-[TypeLibType(4160)]
+[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
 [Guid("197163D0-18F7-4081-BD8F-3C9788D29A9C")]
 public interface ITNBXFields
 {
