@@ -30,8 +30,7 @@ namespace AxQuadator {
             IRenviniaXAidHookEvents_OnAidKeyEvent e = new IRenviniaXAidHookEvents_OnAidKeyEvent(value);
             // The bool goes back to the COM caller unchanged, so the parent's handlers decide the
             // key's result.
-            bool @as = this.parent.RaiseOnOnAidKey(this.parent, e);
-            return @as;
+            return this.parent.RaiseOnOnAidKey(this.parent, e);
         }
     }
     
