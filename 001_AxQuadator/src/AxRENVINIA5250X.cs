@@ -109,7 +109,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("Host", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.Host;
+				return ocx.Host;
 			}
             set
             {
@@ -132,7 +132,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("HostFields", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.TNBXFields) ocx.HostFields;
+				return ocx.HostFields;
 			}
 		}
         /// <summary>
@@ -147,7 +147,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("EditFields", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.TNBXFields) ocx.EditFields;
+				return ocx.EditFields;
 			}
 		}
         /// <summary>
@@ -162,7 +162,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("Cols", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (int) ocx.Cols;
+				return ocx.Cols;
 			}
 		}
         /// <summary>
@@ -177,7 +177,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("Rows", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (int) ocx.Rows;
+				return ocx.Rows;
 			}
 		}
         /// <summary>
@@ -192,7 +192,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("ConnectionName", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.ConnectionName;
+				return ocx.ConnectionName;
 			}
             set
             {
@@ -213,7 +213,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("AidKey", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.TNBXAID) ocx.AidKey;
+				return ocx.AidKey;
 			}
             set
             {
@@ -234,7 +234,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("ScreenId", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (int) ocx.ScreenId;
+				return ocx.ScreenId;
 			}
 		}
         /// <summary>
@@ -249,7 +249,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SessionState", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.TNBXSS) ocx.SessionState;
+				return ocx.SessionState;
 			}
 		}
         /// <summary>
@@ -264,7 +264,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("IsLocked", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.IsLocked;
+				return ocx.IsLocked;
 			}
 		}
         /// <summary>
@@ -279,7 +279,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("Port", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (int) ocx.Port;
+				return ocx.Port;
 			}
             set
             {
@@ -300,7 +300,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("Debug", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.Debug;
+				return ocx.Debug;
 			}
             set
             {
@@ -321,7 +321,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("DebugDir", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.DebugDir;
+				return ocx.DebugDir;
 			}
             set
             {
@@ -342,7 +342,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("ConversionTable", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.ConversionTable;
+				return ocx.ConversionTable;
 			}
             set
             {
@@ -365,7 +365,7 @@ namespace AxQuadator
 					throw new AxHost.InvalidActiveXStateException("CtlLocation", AxHost.ActiveXInvokeKind.PropertyGet);
 				// Named CtlLocation because Control.Location already exists on this class; it maps
 				// to the control's own Location property, not the form position.
-				return (System.String) ocx.Location;
+				return ocx.Location;
 			}
             set
             {
@@ -387,7 +387,7 @@ namespace AxQuadator
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("XLockDelay", AxHost.ActiveXInvokeKind.PropertyGet);
 				// Passed through unchanged; no range is checked on this side.
-				return (int) ocx.XLockDelay;
+				return ocx.XLockDelay;
 			}
             set
             {
@@ -408,7 +408,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("UserId", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.UserId;
+				return ocx.UserId;
 			}
             set
             {
@@ -431,7 +431,7 @@ namespace AxQuadator
 					throw new AxHost.InvalidActiveXStateException("Password", AxHost.ActiveXInvokeKind.PropertyGet);
 				// The value is not masked or cleared here; whatever the control returns is handed
 				// to the caller as is.
-				return (System.String) ocx.Password;
+				return ocx.Password;
 			}
             set
             {
@@ -452,7 +452,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("DeviceName", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.DeviceName;
+				return ocx.DeviceName;
 			}
             set
             {
@@ -473,7 +473,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("RandomSeed", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.RandomSeed;
+				return ocx.RandomSeed;
 			}
 		}
         /// <summary>
@@ -488,7 +488,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("TerminalType", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.RENVINIA5250XTT) ocx.TerminalType;
+				return ocx.TerminalType;
 			}
             set
             {
@@ -509,7 +509,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("CodePage", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.TNBXCP) ocx.CodePage;
+				return ocx.CodePage;
 			}
             set
             {
@@ -546,7 +546,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SubKey", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.SubKey;
+				return ocx.SubKey;
 			}
             set
             {
@@ -567,7 +567,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("LastErrMsg", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.LastErrMsg;
+				return ocx.LastErrMsg;
 			}
 		}
         /// <summary>
@@ -582,7 +582,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("KeepAlive", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.KeepAlive;
+				return ocx.KeepAlive;
 			}
             set
             {
@@ -603,7 +603,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("ExcludeEmptyFields", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.ExcludeEmptyFields;
+				return ocx.ExcludeEmptyFields;
 			}
             set
             {
@@ -624,7 +624,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSL", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSL;
+				return ocx.SSL;
 			}
             set
             {
@@ -645,7 +645,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLCertFile", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.SSLCertFile;
+				return ocx.SSLCertFile;
 			}
             set
             {
@@ -668,7 +668,7 @@ namespace AxQuadator
 					throw new AxHost.InvalidActiveXStateException("SSLCertPassword", AxHost.ActiveXInvokeKind.PropertyGet);
 				// The certificate password is read back from the control as plain text, the same
 				// as Password.
-				return (System.String) ocx.SSLCertPassword;
+				return ocx.SSLCertPassword;
 			}
             set
             {
@@ -689,7 +689,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLKeyFile", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.SSLKeyFile;
+				return ocx.SSLKeyFile;
 			}
             set
             {
@@ -710,7 +710,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLRootCertFile", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (System.String) ocx.SSLRootCertFile;
+				return ocx.SSLRootCertFile;
 			}
             set
             {
@@ -731,7 +731,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLDisplay", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLDisplay;
+				return ocx.SSLDisplay;
 			}
             set
             {
@@ -752,7 +752,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLAcceptSelfSigned", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLAcceptSelfSigned;
+				return ocx.SSLAcceptSelfSigned;
 			}
             set
             {
@@ -773,7 +773,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLAcceptExpired", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLAcceptExpired;
+				return ocx.SSLAcceptExpired;
 			}
             set
             {
@@ -794,7 +794,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLAcceptNotYetValid", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLAcceptNotYetValid;
+				return ocx.SSLAcceptNotYetValid;
 			}
             set
             {
@@ -815,7 +815,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLAcceptInvalid", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLAcceptInvalid;
+				return ocx.SSLAcceptInvalid;
 			}
             set
             {
@@ -836,7 +836,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLAcceptInvalidCA", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLAcceptInvalidCA;
+				return ocx.SSLAcceptInvalidCA;
 			}
             set
             {
@@ -857,7 +857,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLEnableDialogs", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (bool) ocx.SSLEnableDialogs;
+				return ocx.SSLEnableDialogs;
 			}
             set
             {
@@ -878,7 +878,7 @@ namespace AxQuadator
 			{
 				if (ocx == null)
 					throw new AxHost.InvalidActiveXStateException("SSLMethod", AxHost.ActiveXInvokeKind.PropertyGet);
-				return (Quadator.TNBSSLMethod) ocx.SSLMethod;
+				return ocx.SSLMethod;
 			}
             set
             {
@@ -968,7 +968,7 @@ namespace AxQuadator
 		{
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("ClassNameIs", AxHost.ActiveXInvokeKind.MethodInvoke);
-			return (bool) ocx.ClassNameIs(name);
+			return ocx.ClassNameIs(name);
 		}
         /// <summary>
         ///    Maps to the method <see cref="ITNB5250X.DisplayText()">DisplayText()</see>
@@ -980,7 +980,7 @@ namespace AxQuadator
 				throw new AxHost.InvalidActiveXStateException("DisplayText", AxHost.ActiveXInvokeKind.MethodInvoke);
             // -1 for row, column and length is what the parameterless form sends, so
             // DisplayText(-1, -1, -1) behaves identically.
-            return (System.String)ocx.DisplayText(-1, -1, -1);
+            return ocx.DisplayText(-1, -1, -1);
 		}
         /// <summary>
         ///    Maps to the method <see cref="ITNB5250X.DisplayText(int,int,int)">DisplayText(int,int,int)</see>
@@ -990,7 +990,7 @@ namespace AxQuadator
 		{
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("DisplayText", AxHost.ActiveXInvokeKind.MethodInvoke);
-            return (System.String)ocx.DisplayText(row, col, len);
+            return ocx.DisplayText(row, col, len);
 		}
         /// <summary>
         ///    Maps to the method <see cref="ITNB5250X.SetControlHandle">SetControlHandle</see>
@@ -1011,7 +1011,7 @@ namespace AxQuadator
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("GetControlHandle", AxHost.ActiveXInvokeKind.MethodInvoke);
             // Returned as an int; the same width limit as ShowEditor applies to any handle value.
-            return (int)ocx.GetControlHandle();
+            return ocx.GetControlHandle();
 		}
         /// <summary>
         ///    Maps to the method <see cref="ITNB5250X.get_ScreenRow">get_ScreenRow</see>
@@ -1023,7 +1023,7 @@ namespace AxQuadator
 				throw new AxHost.InvalidActiveXStateException("get_ScreenRow", AxHost.ActiveXInvokeKind.MethodInvoke);
             // Kept under its COM accessor name because the control exposes ScreenRow as an indexed
             // property, which C# can only call as a method.
-            return (System.String)ocx.get_ScreenRow(index);
+            return ocx.get_ScreenRow(index);
 		}
         /// <summary>
         ///    Maps to the method <see cref="ITNB5250X.SendAid">SendAid</see>
@@ -1055,7 +1055,7 @@ namespace AxQuadator
 		{
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("IsConnected", AxHost.ActiveXInvokeKind.MethodInvoke);
-			return (bool) ocx.IsConnected();
+			return ocx.IsConnected();
 		}
         /// <summary>
         ///    Maps to the method <see cref="ITNB5250X.Disconnect">Disconnect</see>
@@ -1094,7 +1094,7 @@ namespace AxQuadator
 				// creation.
 				eventMulticaster = new AxRENVINIA5250XEventMulticaster(this);
 				//hook-up the multicaster to the connection point.
-				cookie = new AxHost.ConnectionPointCookie((object) ocx, (object) eventMulticaster, typeof(Quadator.ITNBXEvents));
+				cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(Quadator.ITNBXEvents));
 				} 
 			catch ( Exception ) 
 				{
