@@ -57,9 +57,7 @@ Friend Class frmEmulation
     Private Sub btnAidKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnAidKey.Click
         Dim index As Short = btnAidKey.GetIndex(eventSender)
         Dim i As Integer
-        Dim C As System.Windows.Forms.Control = New System.Windows.Forms.Control
-        Dim F As Quadator.ITNBXFields
-        F = Telnet.HostFields
+        Dim C As System.Windows.Forms.Control
         Try
             For i = 0 To frameDisplay.Controls.Count - 1
                 C = frameDisplay.Controls.Item(i)
@@ -333,7 +331,7 @@ Friend Class frmEmulation
         CurFld = Telnet.HostFields
 
         For i = 0 To CurFld.Count - 1
-            NewFld = CurFld.get_Items(CShort(i))
+            NewFld = CurFld.get_Items(i)
             If NewFld.Editable Then
                 If NewFld.Visible Then
                     txtIdx = txtIdx + 1
@@ -401,7 +399,7 @@ Friend Class frmEmulation
                 ' Field colors are OLE colors. In reverse image the field color becomes the
                 ' background and the text is drawn white.
                 NewCtrl.BackColor = System.Drawing.ColorTranslator.FromOle(NewFld.Color)
-                NewCtrl.ForeColor = System.Drawing.ColorTranslator.FromOle(CInt(&HFFFFFF))
+                NewCtrl.ForeColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
             Else
                 NewCtrl.ForeColor = System.Drawing.ColorTranslator.FromOle(NewFld.Color)
             End If
