@@ -146,7 +146,7 @@ Friend Class frmEmulation
                 Case 35
                     Telnet.AidKey = Quadator.TNBXAID.akPgRight
                 Case Else
-                    Telnet.AidKey = 0
+                    Telnet.AidKey = Quadator.TNBXAID.akNoOp
             End Select
         Catch ex As Exception
             ' Any failure while copying fields or sending the key ends the session.
@@ -225,29 +225,29 @@ Friend Class frmEmulation
         ' A reference to the list box
         With Me.cboCodePage
             ' Add strings to the ListBox.
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Australia", 37))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Belgium", 500))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Canada", 37))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("CzechRepublic", 2975))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Denmark", 277))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Finland", 278))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("France", 297))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Germany", 273))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Greece", 423))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Greece2", 875))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Italy", 280))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("LatinAmerica", 284))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Netherlands", 37))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Norway", 277))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Poland", 2978))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Portugal", 37))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Spain", 284))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Sweden", 278))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("SwitzerlandFrench", 500))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("SwitzerlandGerman", 1148))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("UnitedKingdom", 285))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("UnitedStates", 37))
-            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("International", 850))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Australia", Quadator.TNBXCP.cpAustralia))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Belgium", Quadator.TNBXCP.cpBelgium))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Canada", Quadator.TNBXCP.cpCanada))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("CzechRepublic", Quadator.TNBXCP.cpCzechRepublic))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Denmark", Quadator.TNBXCP.cpDenmark))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Finland", Quadator.TNBXCP.cpFinland))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("France", Quadator.TNBXCP.cpFrance))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Germany", Quadator.TNBXCP.cpGermany))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Greece", Quadator.TNBXCP.cpGreece))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Greece2", Quadator.TNBXCP.cpGreece2))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Italy", Quadator.TNBXCP.cpItaly))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("LatinAmerica", Quadator.TNBXCP.cpLatinAmerica))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Netherlands", Quadator.TNBXCP.cpNetherlands))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Norway", Quadator.TNBXCP.cpNorway))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Poland", Quadator.TNBXCP.cpPoland))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Portugal", Quadator.TNBXCP.cpPortugal))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Spain", Quadator.TNBXCP.cpSpain))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("Sweden", Quadator.TNBXCP.cpSweden))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("SwitzerlandFrench", Quadator.TNBXCP.cpSwitzerlandFrench))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("SwitzerlandGerman", Quadator.TNBXCP.cpSwitzerlandGerman))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("UnitedKingdom", Quadator.TNBXCP.cpUnitedKingdom))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("UnitedStates", Quadator.TNBXCP.cpUnitedStates))
+            .Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("International", Quadator.TNBXCP.cpInternational))
         End With
     End Sub
 
