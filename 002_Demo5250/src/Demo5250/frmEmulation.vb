@@ -309,7 +309,7 @@ Friend Class frmEmulation
 
 	Private Sub Telnet_OnScreenChange(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnScreenChange
         Dim NewFld As Quadator.TNBXField
-        Dim CurFld As Quadator.TNBXFields
+        Dim Fields As Quadator.TNBXFields
         Dim i As Short
         Dim NewCtrlIdx As Short
         Dim NewCtrl As System.Windows.Forms.Control
@@ -328,10 +328,10 @@ Friend Class frmEmulation
         txtIdx = 0
         lblIdx = 0
         pwdIdx = 0
-        CurFld = Telnet.HostFields
+        Fields = Telnet.HostFields
 
-        For i = 0 To CurFld.Count - 1
-            NewFld = CurFld.get_Items(i)
+        For i = 0 To Fields.Count - 1
+            NewFld = Fields.get_Items(i)
             If NewFld.Editable Then
                 If NewFld.Visible Then
                     txtIdx = txtIdx + 1
@@ -404,7 +404,7 @@ Friend Class frmEmulation
                 NewCtrl.ForeColor = System.Drawing.ColorTranslator.FromOle(NewFld.Color)
             End If
             'Set focus to editable area
-            If NewFld.Pos <= CurFld.CursorPos And (NewFld.Pos + NewFld.Len()) > CurFld.CursorPos Then
+            If NewFld.Pos <= Fields.CursorPos And (NewFld.Pos + NewFld.Len()) > Fields.CursorPos Then
                 ' Focus goes to the field holding the cursor, where Pos <= CursorPos < Pos + Len.
                 ' For example, Pos 100 and Len 10 match cursor positions 100 to 109.
                 NewCtrl.Focus()
@@ -414,20 +414,20 @@ Friend Class frmEmulation
 
 
 	Private Sub Telnet_OnSessionState(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnSessionState
-        Dim SSS As String
+        Dim StateText As String
         Select Case Telnet.SessionState
             Case Quadator.TNBXSS.ssNoSession
-                SSS = "DISCONNECTED"
+                StateText = "DISCONNECTED"
             Case Quadator.TNBXSS.ssSscpLu
-                SSS = "SSCP-LU"
+                StateText = "SSCP-LU"
             Case Quadator.TNBXSS.ssLuLu
-                SSS = "LU-LU"
+                StateText = "LU-LU"
             ' Session states not listed here blank the panel.
             Case Else
-                SSS = ""
+                StateText = ""
         End Select
         'UPGRADE_WARNING: Couldn't resolve default property of object StbConnStatus.Panels().Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        StbConnStatus.Panels(1).Text = SSS
+        StbConnStatus.Panels(1).Text = StateText
 	End Sub
 	
 	Private Sub Telnet_OnSystemLock(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Telnet.OnSystemLock
