@@ -842,8 +842,7 @@ public System.Windows.Forms.ToolTip ToolTip1;
 		private void btnAidKey_Click( Object eventSender , EventArgs eventArgs )
 		{
 			int i;
-			Control Ctl = new Control();
-			ITNBXFields HFields = Telnet.HostFields;
+			Control Ctl;
 			try
 			{
 				// get the text defined by the user
@@ -853,9 +852,9 @@ public System.Windows.Forms.ToolTip ToolTip1;
 					// Both sides of & are always evaluated, so the field lookup by Tag also runs
 					// for labels. Every control in the panel must therefore carry a valid field
 					// index.
-					if( Ctl is TextBox & ((ITNBXField)Telnet.HostFields.get_Items( Ctl.Tag )).Editable )
+					if( Ctl is TextBox & Telnet.HostFields.get_Items( Ctl.Tag ).Editable )
 					{
-						((ITNBXField)Telnet.HostFields.get_Items( Ctl.Tag )).Data = Ctl.Text;
+						Telnet.HostFields.get_Items( Ctl.Tag ).Data = Ctl.Text;
 					}
 				}
 				// The button caption is passed as the key name, so renaming a caption changes what
@@ -945,9 +944,9 @@ public System.Windows.Forms.ToolTip ToolTip1;
 					{
 						txtIdx = txtIdx + 1;
 						k = txtIdx;
-						ctl = (Control)new TextBox();
-						((TextBoxBase)(TextBox)ctl).MaxLength = HField.Len;
-						((TextBoxBase)(TextBox)ctl).BorderStyle = BorderStyle.None;
+						ctl = new TextBox();
+						((TextBox)ctl).MaxLength = HField.Len;
+						((TextBox)ctl).BorderStyle = BorderStyle.None;
 						ctl.Parent = FrameDisplay;
 						ctl.Text = HField.Data;
 						ctl.Visible = true;
@@ -958,16 +957,16 @@ public System.Windows.Forms.ToolTip ToolTip1;
 						pwdIdx = pwdIdx + 1;
 						////use field "pwdIdx"
 						k = pwdIdx;
-						ctl = (Control)new TextBox();
-						((TextBoxBase)(TextBox)ctl).MaxLength = HField.Len;
-						((TextBox)ctl).PasswordChar = Convert.ToChar( "*" );
-						((TextBoxBase)(TextBox)ctl).BorderStyle = BorderStyle.None;
+						ctl = new TextBox();
+						((TextBox)ctl).MaxLength = HField.Len;
+						((TextBox)ctl).PasswordChar = '*';
+						((TextBox)ctl).BorderStyle = BorderStyle.None;
 						ctl.Parent = FrameDisplay;
 						ctl.Text = HField.Data;
 						ctl.Visible = true;
 						ctl.Enabled = true;
 					}
-					((TextBoxBase)(TextBox)ctl).AutoSize = false;
+					((TextBox)ctl).AutoSize = false;
 				}
 				//if isn't editable it's a label
 				else
@@ -975,7 +974,7 @@ public System.Windows.Forms.ToolTip ToolTip1;
 					lblIdx = lblIdx + 1;
 					////increase the counter of labels
 					k = lblIdx;
-					ctl = (Control)new Label();
+					ctl = new Label();
 					((Label)ctl).AutoSize = false;
 					ctl.Parent = FrameDisplay;
 					ctl.Text = HField.Data;
@@ -985,13 +984,13 @@ public System.Windows.Forms.ToolTip ToolTip1;
 				// The tag holds the host field index; btnAidKey_Click uses it to find the field a
 				// text box writes back to, so every created control needs it.
 				ctl.Tag = i;
-				ctl.Height = (int)( increase_y );
+				ctl.Height = increase_y;
 				// Host columns start at 1 and each cell is 8 by 16 pixels, with rows spaced 17
 				// apart. Col 1 gives Left 8, and Row 2 gives Top 8 + 17*2 - 1 = 41.
-				ctl.Left = (int)( 8 + increase_x * (HField.Col - 1) );
-				ctl.Top = (int)( 8 + ( increase_y + 1 ) * HField.Row - 1 );
+				ctl.Left = 8 + increase_x * (HField.Col - 1);
+				ctl.Top = 8 + ( increase_y + 1 ) * HField.Row - 1;
 				// Len 10 gives a width of 80 pixels.
-				ctl.Width = (int)( increase_x * HField.Len );
+				ctl.Width = increase_x * HField.Len;
 				if( HField.Reverse )
 				{
 					// Reverse fields use the field colour as the background and draw white text
