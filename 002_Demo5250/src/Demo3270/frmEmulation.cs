@@ -861,10 +861,10 @@ public System.Windows.Forms.ToolTip ToolTip1;
 				// is sent.
 				Telnet.SendAid( ((Button)eventSender).Text );
 			}
-			catch( Exception eventArg_Renamed )
+			catch( Exception ex )
 			{
 				// Any failure while copying field data or sending the key ends the session.
-				MessageBox.Show( eventArg_Renamed.Message );
+				MessageBox.Show( ex.Message );
 				Telnet.Disconnect();
 			}
 		}
