@@ -120,7 +120,7 @@ Friend Class frmQuery
 		IdPref = -1
 		' Reads screen rows 4 to 20 and stops once an entry number reaches NextId, so entries from
 		' NextId onward are never listed.
-		While i <= 20 And (IdPref < NextId Or NextId = 0)
+		While i <= MAX_ROW And (IdPref < NextId Or NextId = 0)
 			Value = Trim(frmLogin.DefInstance.Telnet.get_ScreenRow(i))
 			
 			If InStr(Value, " ") <> 0 Then
