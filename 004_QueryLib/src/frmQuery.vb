@@ -162,7 +162,7 @@ Friend Class frmQuery
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 		Me.EnableControls(False)
 		Dim IsAList As Boolean = False
-		Dim z As Short
+		Dim LastId As Short
 		With frmLogin.DefInstance
 			.Sync.Wait(0)
 			.Trace.Trace("STEP 4 - cmdBegin_Click")
@@ -170,11 +170,11 @@ Friend Class frmQuery
 			' controls are always restored at the end.
 			On Error Resume Next
 			If Err.Number = 0 Then
-				z = -1
+				LastId = -1
 				' Keep paging while the host shows the F8 footer and the last entry number read is
 				' still below NextId. NextId = 0 means read every page.
-				While .Sync.WaitFor("<F8>  FORward page", 100) And (z < NextId Or NextId = 0)
-					z = LoadList(NextId, IsAList)
+				While .Sync.WaitFor("<F8>  FORward page", 100) And (LastId < NextId Or NextId = 0)
+					LastId = LoadList(NextId, IsAList)
 					.Sync.SendKeys("@8@W")
 				End While
 				''
