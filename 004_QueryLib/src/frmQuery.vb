@@ -313,7 +313,6 @@ Friend Class frmQuery
 		
 		Dim BookInfo As Object
 		Dim i As Short
-		Dim TmpInfo As Object
 		
 		Dim TempTitle
 		Dim Temp As String
@@ -343,8 +342,7 @@ Friend Class frmQuery
 				Temp = Temp & vbNewLine & TempTitle & vbNewLine
 			End If
 			
-			TmpInfo = Trim(BookInfo.Value)
-			Temp = Temp & vbTab & TmpInfo & vbNewLine
+			Temp = Temp & vbTab & Trim(BookInfo.Value) & vbNewLine
 			
 			i = i + 1
 			
