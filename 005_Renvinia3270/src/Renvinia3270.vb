@@ -47,12 +47,12 @@ Public Class Renvinia3270
         pmMacros.MenuItems.Clear()
 
         Dim i As Integer
-        Dim Mcros As Object
+        Dim Macros As Object
 
-        Mcros = RenviniaXProfilesM.Items(Telnet.SubKey)
+        Macros = RenviniaXProfilesM.Items(Telnet.SubKey)
 
-        For i = 0 To Mcros.Count - 1
-            pmMacros.MenuItems.Add(Mcros(i), AddressOf miMacro_Click)
+        For i = 0 To Macros.Count - 1
+            pmMacros.MenuItems.Add(Macros(i), AddressOf miMacro_Click)
         Next
     End Sub
 
