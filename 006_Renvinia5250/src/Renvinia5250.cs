@@ -393,15 +393,15 @@ namespace Renvinia5250
 		{
 			// Attach telnet control to the emulator
 
-			RenviniaXEmulator1.ProfilesControl = (object)RenviniaXProfilesS;
-			this.Telnet.ProfilesControl = (object)RenviniaXProfilesC;
+			RenviniaXEmulator1.ProfilesControl = RenviniaXProfilesS;
+			this.Telnet.ProfilesControl = RenviniaXProfilesC;
 			this.RenviniaXIndFile1.ProfilesControl = this.RenviniaXProfilesF;
 
 			// Every consumer gets the same Telnet control, so they all act on one host session.
-			RenviniaXEmulator1.TelnetControl = (object)Telnet;
-			RenviniaXStatusBar1.TelnetControl = (object)Telnet;
+			RenviniaXEmulator1.TelnetControl = Telnet;
+			RenviniaXStatusBar1.TelnetControl = Telnet;
 
-			RenviniaXMacro1.TelnetControl = (object)Telnet;
+			RenviniaXMacro1.TelnetControl = Telnet;
 
 			RenviniaXTrace1.TelnetControl = this.Telnet;
 
@@ -410,11 +410,11 @@ namespace Renvinia5250
 
 			// Attach status bar
 
-			RenviniaXStatusBar1.EmulatorControl = (object)RenviniaXEmulator1;
+			RenviniaXStatusBar1.EmulatorControl = RenviniaXEmulator1;
 
 			// Attach keyboard remapping, enable emulator cut&paste and show emulator trace window
 
-			RenviniaXEmulator1.AidHookControl = (object)RenviniaXAidHook1;
+			RenviniaXEmulator1.AidHookControl = RenviniaXAidHook1;
 			// Allows screen text to be selected for Copy.
 			RenviniaXEmulator1.EnableSelection = true;
 			
