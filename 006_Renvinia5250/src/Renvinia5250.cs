@@ -433,9 +433,7 @@ namespace Renvinia5250
 
 		private string GetMacroFilename()
 		{
-			string MacroName;
-			MacroName = InputBox.ShowInputBox();
-			return MacroName;
+			return InputBox.ShowInputBox();
 		}
 
 		/// <summary>
